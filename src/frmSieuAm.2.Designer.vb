@@ -1,0 +1,57 @@
+Partial Class frmSieuAm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents LayoutControl1 As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents Root As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents gv As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridView1 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents cmdThoat As System.Windows.Forms.Button
+    Friend WithEvents cmdSua As System.Windows.Forms.Button
+    Friend WithEvents cmdXoa As System.Windows.Forms.Button
+    Friend WithEvents cmdBoQua As System.Windows.Forms.Button
+    Friend WithEvents cmdLuu As System.Windows.Forms.Button
+    Friend WithEvents cmdMoi As System.Windows.Forms.Button
+    Friend WithEvents txtLoiDan As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtKetLuan As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtTaiKham As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem2 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem3 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem4 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents PanelControl2 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents LayoutControl2 As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents txtDienThoai As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtDiaChi As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtTuoi As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtHoTen As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtMaBN As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlGroup1 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem5 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem6 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem7 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem8 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem10 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents PanelControl3 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents PanelControl4 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelControl8 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents chkChon1 As System.Windows.Forms.CheckBox
+    Friend WithEvents PanelControl5 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelControl11 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents chkChon2 As System.Windows.Forms.CheckBox
+    Friend WithEvents PanelControl6 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelControl9 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents chkChon3 As System.Windows.Forms.CheckBox
+    Friend WithEvents PanelControl7 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelControl10 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents chkChon4 As System.Windows.Forms.CheckBox
+    Friend WithEvents PanelControl12 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelControl14 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents cobThietBi As System.Windows.Forms.ComboBox
+    Friend WithEvents cmdViewHinh As System.Windows.Forms.Button
+    Friend WithEvents cmdChup As System.Windows.Forms.Button
+    Friend WithEvents pHinh1 As System.Windows.Forms.PictureBox
+    Friend WithEvents pHinh2 As System.Windows.Forms.PictureBox
+    Friend WithEvents pHinh3 As System.Windows.Forms.PictureBox
+    Friend WithEvents pHinh4 As System.Windows.Forms.PictureBox
+End Class
