@@ -276,3 +276,18 @@ Public Class DocTableBanquyenCompletedEventArgs
         End Get
     End Property
 End Class
+
+'''<remarks/>
+Public Delegate Sub GetDateNowCompletedEventHandler(ByVal sender As Object, ByVal e As GetDateNowCompletedEventArgs)
+
+'''<remarks/>
+Public Delegate Sub DocTableBanquyenCompletedEventHandler(ByVal sender As Object, ByVal e As DocTableBanquyenCompletedEventArgs)
+
+'''<remarks/>
+Public Delegate Sub SetRecodebqCompletedEventHandler(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
+
+'''<remarks/>
+Public Delegate Sub UpdateRecodebqCompletedEventHandler(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
+
+'''<remarks/>
+Public Delegate Sub GuiyeucauCompletedEventHandler(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)

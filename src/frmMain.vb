@@ -81,6 +81,8 @@ Public Class frmMain
         Me.Text = "Phần mềm trả kết quả siêu âm [" & ts_tenphanmem & "] " & temp
 
         Ketnoidulieu()
+        ts_FileVersion = Val(New ClsDuLieu().ExeCuteScalar("select FileVersion from tbl_update"))
+        frmUpdate.ShowDialog()
         Docthongtin()
         Khoidong()
 

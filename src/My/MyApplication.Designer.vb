@@ -17,7 +17,7 @@ Namespace My
         
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()>  _
         Protected Overrides Sub OnCreateMainForm()
-            Me.MainForm = Global.frmMain
+            Me.MainForm = Global.wspeldedex.frmMain
         End Sub
     End Class
 End Namespace
