@@ -126,6 +126,7 @@ Namespace DevExpress.XtraGrid
             Next
             Dim view = TryCast(_owner.MainView, Views.Grid.GridView)
             ' Keys that leave the cell post the editor first; a refused value keeps the key from acting.
+            ' Other keys typed into an open editor are the editor's own.
             Select Case keyData And Keys.KeyCode
                 Case Keys.Enter, Keys.Tab, Keys.Up, Keys.Down, Keys.PageUp, Keys.PageDown
                     If view IsNot Nothing AndAlso Not view.PostEditor() Then Return True
@@ -133,6 +134,8 @@ Namespace DevExpress.XtraGrid
                     If view IsNot Nothing Then view.ClearCellError()
                     ' Mono drops the focus with the cancelled editor; the grid keeps it.
                     If IsCurrentCellInEditMode Then BeginInvoke(New MethodInvoker(Sub() If Not ContainsFocus Then Focus()))
+                Case Else
+                    If IsCurrentCellInEditMode Then Return MyBase.ProcessCmdKey(msg, keyData)
             End Select
             If _owner.OnProcessGridKey(New KeyEventArgs(keyData)) Then Return True
             Return MyBase.ProcessCmdKey(msg, keyData)

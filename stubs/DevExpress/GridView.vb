@@ -67,11 +67,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 Return _gc
             End Get
             Set(ByVal value As GridControl)
-                If value Is _gc Then Return
-                If _g IsNot Nothing Then Hook(_g, False)
-                _gc = value : _g = If(value Is Nothing, Nothing, value.Grid)
-                If value Is Nothing Then Return
-                Hook(_g, True)
+                If value Is _gc OrElse value Is Nothing OrElse _gc IsNot Nothing Then Return
+                _gc = value : _g = value.Grid
+                Hook(_g)
                 AddHandler value.FilterClose.Click, Sub() ClearFilter()
                 AddHandler value.NewRowPanel.Leave, AddressOf OnNewRowLeave
                 If value.MainView IsNot Me Then value.MainView = Me
@@ -112,6 +110,10 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 End If
                 Dim r = value
                 If r < 0 OrElse r >= _g.Rows.Count Then Return
+                If NewBoxFocused() IsNot Nothing Then
+                    If Not CommitNewRow() Then Return
+                    _g.Focus()
+                End If
                 Dim c As Integer = If(_g.CurrentCell Is Nothing, -1, _g.CurrentCell.ColumnIndex)
                 If c < 0 OrElse Not _g.Columns(c).Visible Then
                     Dim first = _g.Columns.GetFirstColumn(DataGridViewElementStates.Visible)
@@ -437,74 +439,53 @@ Namespace DevExpress.XtraGrid.Views.Grid
             _g.Invalidate()
         End Sub
 
+        ' Auto-filter boxes in the bottom of the header band and new item row boxes under the rows,
+        ' each over its column.
         Private Sub PlaceFilterBoxes()
             If _g Is Nothing Then Return
             Dim h = _g.ColumnHeadersHeight - _capH
             For Each c In Columns
                 If c.FilterBox Is Nothing Then Continue For
-                Dim show = OptionsView.ShowAutoFilterRow AndAlso c.Col IsNot Nothing AndAlso c.Col.Visible AndAlso c.Col.Index >= 0
-                If show Then
-                    Dim r = _g.GetColumnDisplayRectangle(c.Col.Index, False)
-                    show = r.Width > 2
-                    If show Then c.FilterBox.SetBounds(r.X + 1, _g.ColumnHeadersHeight - h, r.Width - 2, h - 1)
-                End If
-                c.FilterBox.Visible = show
-                show = c.Col IsNot Nothing AndAlso c.Col.Visible AndAlso c.Col.Index >= 0
-                If show Then
-                    Dim r = _g.GetColumnDisplayRectangle(c.Col.Index, False)
-                    show = r.Width > 2
-                    c.NewBox.SetBounds(r.X + 1, 0, r.Width - 2, _gc.NewRowPanel.Height - 1)
-                    c.NewBox.TabIndex = c.Col.DisplayIndex
-                    c.NewBox.ReadOnly = c.Col.ReadOnly
-                End If
-                c.NewBox.Visible = show
+                Dim r = If(c.Col IsNot Nothing AndAlso c.Col.Visible AndAlso c.Col.Index >= 0, _g.GetColumnDisplayRectangle(c.Col.Index, False), Rectangle.Empty)
+                c.FilterBox.Visible = OptionsView.ShowAutoFilterRow AndAlso r.Width > 2
+                c.NewBox.Visible = r.Width > 2
+                If r.Width <= 2 Then Continue For
+                c.FilterBox.SetBounds(r.X + 1, _capH, r.Width - 2, h - 1)
+                c.NewBox.SetBounds(r.X + 1, 0, r.Width - 2, _gc.NewRowPanel.Height - 1)
+                c.NewBox.TabIndex = c.Col.DisplayIndex
+                c.NewBox.ReadOnly = c.Col.ReadOnly
             Next
         End Sub
 
+        ' The DataGridView takes no translucent colours: a colour with alpha is drawn blended over the
+        ' window colour, as it would show when painted over the row.
         Private Shared Function Opaque(ByVal c As Color) As Color
-            Return If(c.A = 255, c, Color.FromArgb(255, c))
+            If c.A = 255 Then Return c
+            Dim w = SystemColors.Window, k = c.A / 255.0
+            Return Color.FromArgb(CInt(c.R * k + w.R * (1 - k)), CInt(c.G * k + w.G * (1 - k)), CInt(c.B * k + w.B * (1 - k)))
         End Function
 
         ' ---- DataGridView events ----
 
-        Private Sub Hook(ByVal g As GridInner, ByVal add As Boolean)
-            If add Then
-                AddHandler g.CellFormatting, AddressOf OnCellFormatting
-                AddHandler g.CellPainting, AddressOf OnCellPainting
-                AddHandler g.CurrentCellChanged, AddressOf OnCurrentCellChanged
-                AddHandler g.CellMouseClick, AddressOf OnCellMouseClick
-                AddHandler g.KeyDown, AddressOf OnKeyDown
-                AddHandler g.KeyUp, AddressOf OnKeyUp
-                AddHandler g.CellValidating, AddressOf OnCellValidating
-                AddHandler g.CellEndEdit, AddressOf OnCellEndEdit
-                AddHandler g.CellValueChanged, AddressOf OnCellValueChanged
-                AddHandler g.RowValidating, AddressOf OnRowValidating
-                AddHandler g.DataError, AddressOf OnDataError
-                AddHandler g.ColumnWidthChanged, AddressOf OnColumnWidthChanged
-                AddHandler g.Scroll, AddressOf OnLayoutChanged
-                AddHandler g.SizeChanged, AddressOf OnLayoutChanged
-                AddHandler g.ColumnDisplayIndexChanged, AddressOf OnLayoutChanged
-                AddHandler g.Enter, AddressOf OnEnter
-                AddHandler g.Leave, AddressOf OnLeave
-            Else
-                RemoveHandler g.CellFormatting, AddressOf OnCellFormatting
-                RemoveHandler g.CellPainting, AddressOf OnCellPainting
-                RemoveHandler g.CurrentCellChanged, AddressOf OnCurrentCellChanged
-                RemoveHandler g.CellMouseClick, AddressOf OnCellMouseClick
-                RemoveHandler g.KeyDown, AddressOf OnKeyDown
-                RemoveHandler g.KeyUp, AddressOf OnKeyUp
-                RemoveHandler g.CellValidating, AddressOf OnCellValidating
-                RemoveHandler g.CellEndEdit, AddressOf OnCellEndEdit
-                RemoveHandler g.CellValueChanged, AddressOf OnCellValueChanged
-                RemoveHandler g.RowValidating, AddressOf OnRowValidating
-                RemoveHandler g.DataError, AddressOf OnDataError
-                RemoveHandler g.ColumnWidthChanged, AddressOf OnColumnWidthChanged
-                RemoveHandler g.Scroll, AddressOf OnLayoutChanged
-                RemoveHandler g.SizeChanged, AddressOf OnLayoutChanged
-                RemoveHandler g.ColumnDisplayIndexChanged, AddressOf OnLayoutChanged
-                RemoveHandler g.Enter, AddressOf OnEnter
-                RemoveHandler g.Leave, AddressOf OnLeave
-            End If
+        ' A view is given its GridControl once, by the designer code.
+        Private Sub Hook(ByVal g As GridInner)
+            AddHandler g.CellFormatting, AddressOf OnCellFormatting
+            AddHandler g.CellPainting, AddressOf OnCellPainting
+            AddHandler g.CurrentCellChanged, AddressOf OnCurrentCellChanged
+            AddHandler g.CellMouseClick, AddressOf OnCellMouseClick
+            AddHandler g.KeyDown, AddressOf OnKeyDown
+            AddHandler g.KeyUp, AddressOf OnKeyUp
+            AddHandler g.CellValidating, AddressOf OnCellValidating
+            AddHandler g.CellEndEdit, AddressOf OnCellEndEdit
+            AddHandler g.CellValueChanged, AddressOf OnCellValueChanged
+            AddHandler g.RowValidating, AddressOf OnRowValidating
+            AddHandler g.DataError, AddressOf OnDataError
+            AddHandler g.ColumnWidthChanged, AddressOf OnColumnWidthChanged
+            AddHandler g.Scroll, AddressOf OnLayoutChanged
+            AddHandler g.SizeChanged, AddressOf OnLayoutChanged
+            AddHandler g.ColumnDisplayIndexChanged, AddressOf OnLayoutChanged
+            AddHandler g.Enter, AddressOf OnEnter
+            AddHandler g.Leave, AddressOf OnLeave
         End Sub
 
         Private Function HandleOf(ByVal rowIndex As Integer) As Integer
