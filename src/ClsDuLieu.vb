@@ -104,6 +104,7 @@ Public Class ClsDuLieu
         Dim cm As New SqlCommand(sql, cn)
         Dim str As String = CStr(cm.ExecuteScalar())
         cm.Dispose()
+        cn.Dispose()
         Return str
     End Function
 
@@ -113,9 +114,9 @@ Public Class ClsDuLieu
         Dim cn As SqlConnection = GetConnect()
         cn.Open()
         Dim cm As New SqlCommand(sql, cn)
-        ' The connection stays open while the returned reader is used, and the caller must close
-        ' the reader.
-        Dim dtr As SqlDataReader = cm.ExecuteReader()
+        ' The connection stays open while the returned reader is used, and closing the reader
+        ' closes it.
+        Dim dtr As SqlDataReader = cm.ExecuteReader(CommandBehavior.CloseConnection)
         cm.Dispose()
         Return dtr
     End Function
@@ -369,7 +370,7 @@ Public Class ClsDuLieu
         ' The value may arrive written as a SQL literal, so it is unquoted first to match the
         ' stored text.
         cm.Parameters.AddWithValue("@gt", GiaTriSoSanh(gt))
-        dtr = cm.ExecuteReader()
+        dtr = cm.ExecuteReader(CommandBehavior.CloseConnection)
         cm.Dispose()
         ' True when at least one row has this value.
         If dtr.Read Then

@@ -215,6 +215,7 @@ Public Class Engine
     ''' statement's first word, outside parentheses.</summary>
     Private Function StmtEnd(s As Integer, cond As Boolean) As Integer
         Dim d = 0, cases = 0, first = If(cond, "", Up(s))
+        Dim glue = first = "INSERT" OrElse (first = "CREATE" AndAlso Up(s + 1) = "VIEW") ' takes one SELECT
         For j = If(cond, s, s + 1) To Toks.Count - 1
             If Toks(j).K = "o"c Then
                 If Toks(j).T = "(" Then d += 1
@@ -224,12 +225,16 @@ Public Class Engine
             End If
             Dim u = Toks(j).U
             If d > 0 OrElse u = "" Then Continue For
+            If u = "VALUES" Then glue = False
             If u = "CASE" Then cases += 1 : Continue For
             If u = "END" AndAlso cases > 0 Then cases -= 1 : Continue For
             If Not Starters.Contains(u) Then Continue For
             Dim prev = Up(j - 1)
             If prev = "ON" AndAlso (u = "UPDATE" OrElse u = "DELETE") Then Continue For
-            If u = "SELECT" AndAlso (first = "CREATE" OrElse first = "INSERT" OrElse prev = "UNION" OrElse prev = "ALL") Then Continue For
+            If u = "IF" AndAlso (prev = "TABLE" OrElse prev = "VIEW") Then Continue For
+            If u = "SELECT" AndAlso (glue OrElse prev = "UNION" OrElse prev = "ALL") Then
+                glue = False : Continue For
+            End If
             If u = "SET" AndAlso (first = "UPDATE" OrElse first = "ALTER") Then Continue For
             Return j
         Next
@@ -319,7 +324,6 @@ Public Class Engine
             For Each c In info
                 If c IsNot ident Then cols.Add(c(0))
             Next
-            If Not IsW(i, "VALUES") Then Throw New SqlErr(213, "Column name or number of supplied values does not match table definition.")
         End If
         Dim listed = cols.Exists(Function(c) ident IsNot Nothing AndAlso c.Equals(ident(0), StringComparison.OrdinalIgnoreCase))
         Dim addId = ident IsNot Nothing AndAlso Not listed AndAlso IsW(i, "VALUES")

@@ -37,12 +37,12 @@ Public Module Server
     Private ReadOnly Conns As New Dictionary(Of String, SqliteConnection)(StringComparer.OrdinalIgnoreCase)
 
     Function DbPath(name As String) As String
+        If name = "" OrElse name.Contains("/") OrElse name.StartsWith(".") Then Throw New SqlErr(102, "Incorrect syntax near '" & name & "'.", 15)
         Return Path.Combine(DataDir, name & ".sqlite")
     End Function
 
     ''' <summary>The stored name of a database (names are case-blind), or Nothing.</summary>
     Function FindDb(name As String) As String
-        If name = "" OrElse name.IndexOfAny("/\".ToCharArray()) >= 0 Then Return Nothing
         For Each f In Directory.GetFiles(DataDir, "*.sqlite")
             Dim n = Path.GetFileNameWithoutExtension(f)
             If String.Equals(n, name, StringComparison.OrdinalIgnoreCase) Then Return n
@@ -93,7 +93,6 @@ Public Module Server
     ''' <summary>CREATE DATABASE, and a new database from the schema script on first login.</summary>
     Sub CreateDb(name As String, withSchema As Boolean)
         If FindDb(name) IsNot Nothing Then Throw New SqlErr(1801, "Database '" & name & "' already exists. Choose a different database name.")
-        If name = "" OrElse name.IndexOfAny("/\".ToCharArray()) >= 0 Then Throw New SqlErr(102, "Incorrect syntax near '" & name & "'.", 15)
         File.WriteAllBytes(DbPath(name), New Byte() {})
         If Not withSchema Then Return
         Dim err As SqlErr = Nothing
@@ -130,6 +129,7 @@ Public Module Server
     ''' <summary>RESTORE DATABASE: takes back a file that BACKUP wrote; anything else is refused
     ''' and leaves the databases as they were.</summary>
     Sub Restore(name As String, disk As String)
+        Dim n = If(FindDb(name), name), target = DbPath(n)
         Dim abnormal As New SqlErr(3013, "RESTORE DATABASE is terminating abnormally.")
         If Not File.Exists(disk) Then Throw New SqlErr(3201, "Cannot open backup device '" & disk & "'. Operating system error 2(The system cannot find the file specified.).", 16, abnormal)
         Dim tmp = Path.Combine(DataDir, "restore.tmp")
@@ -147,9 +147,8 @@ Public Module Server
             File.Delete(tmp)
             Throw New SqlErr(3241, "The media family on device '" & disk & "' is incorrectly formed. SQL Server cannot process this media family.", 16, abnormal)
         End Try
-        Dim n = If(FindDb(name), name)
         CloseDb(n)
-        File.Copy(tmp, DbPath(n), True)
+        File.Copy(tmp, target, True)
         File.Delete(tmp)
     End Sub
 End Module
