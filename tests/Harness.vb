@@ -91,6 +91,16 @@ Public Module Harness
         End Get
     End Property
 
+    ' The state that frmMain's licence check leaves when nothing is registered and the user goes on
+    ' to try the program (Docthongtin): no licence, so the demo limits stay in force.
+    Public Sub BehindLicenceCheck()
+        wspeldedex.ts_idbq = 0
+        wspeldedex.ts_banquyen = False : wspeldedex.ts_loibanquyen = True : wspeldedex.ts_hetbanquyen = True
+        wspeldedex.ts_tenkh = "" : wspeldedex.ts_diachikh = "" : wspeldedex.ts_dienthoaikh = ""
+        wspeldedex.ts_loaibq = 3 : wspeldedex.ts_strloibanquyen = "Bản quyền chưa đăng ký"
+        wspeldedex.ts_songaysdpm = 0
+    End Sub
+
     ' Points the program at a new database (made from the base schema) and runs the program's
     ' database update on it, as frmMain_Load does after connecting.
     Public Function NewDatabase(Optional ByVal update As Boolean = True) As String
