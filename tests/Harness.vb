@@ -157,7 +157,7 @@ Public Module Dialogs
                 Messages.Add(CStr(textField.GetValue(f)))
                 Dim wanted As DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.None)
                 Dim buttons As Button() = CType(buttonsField.GetValue(f), Button())
-                Dim b As Button = buttons.FirstOrDefault(Function(x) x IsNot Nothing AndAlso (x.DialogResult = wanted OrElse (wanted = DialogResult.None AndAlso (x.DialogResult = DialogResult.OK OrElse x.DialogResult = DialogResult.Yes))))
+                Dim b As Button = buttons.FirstOrDefault(Function(x) x IsNot Nothing AndAlso If(wanted = DialogResult.None, x.Text = "OK" OrElse x.Text = "Yes", x.Text = wanted.ToString()))
                 If b Is Nothing Then Throw New InvalidOperationException("No button " & wanted.ToString() & " on: " & Messages.Last())
                 b.PerformClick()
             ElseIf f.Modal AndAlso FormActions.ContainsKey(f.GetType()) Then

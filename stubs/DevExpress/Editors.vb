@@ -196,12 +196,18 @@ End Namespace
 
 Namespace DevExpress.XtraEditors
     Friend Module EditorAppearance
+        ' A text box takes no translucent colour: it is blended over the window colour instead.
+        Public Function Opaque(ByVal c As Color) As Color
+            Dim w As Color = SystemColors.Window
+            Return Color.FromArgb((c.R * c.A + w.R * (255 - c.A)) \ 255, (c.G * c.A + w.G * (255 - c.A)) \ 255, (c.B * c.A + w.B * (255 - c.A)) \ 255)
+        End Function
+
         ' Applies the editor's own appearance, and the focused one while it has the focus.
         Public Sub Apply(ByVal c As Control, ByVal p As RepositoryItem, ByVal normalBack As Color)
             If p.Appearance.Font IsNot Nothing Then c.Font = p.Appearance.Font
             If p.Appearance.Options.UseForeColor Then c.ForeColor = p.Appearance.ForeColor
-            c.BackColor = If(p.Appearance.Options.UseBackColor, p.Appearance.BackColor, normalBack)
-            If c.Focused AndAlso p.AppearanceFocused.Options.UseBackColor Then c.BackColor = p.AppearanceFocused.BackColor
+            c.BackColor = If(p.Appearance.Options.UseBackColor, Opaque(p.Appearance.BackColor), normalBack)
+            If c.Focused AndAlso p.AppearanceFocused.Options.UseBackColor Then c.BackColor = Opaque(p.AppearanceFocused.BackColor)
         End Sub
     End Module
 
@@ -234,7 +240,7 @@ Namespace DevExpress.XtraEditors
 
         Protected Overrides Sub OnEnter(ByVal e As EventArgs)
             MyBase.OnEnter(e)
-            If Properties.AppearanceFocused.Options.UseBackColor Then BackColor = Properties.AppearanceFocused.BackColor
+            If Properties.AppearanceFocused.Options.UseBackColor Then BackColor = EditorAppearance.Opaque(Properties.AppearanceFocused.BackColor)
         End Sub
 
         Protected Overrides Sub OnLeave(ByVal e As EventArgs)
@@ -356,7 +362,7 @@ Namespace DevExpress.XtraEditors
 
         Protected Overrides Sub OnEnter(ByVal e As EventArgs)
             MyBase.OnEnter(e)
-            If Properties.AppearanceFocused.Options.UseBackColor Then BackColor = Properties.AppearanceFocused.BackColor
+            If Properties.AppearanceFocused.Options.UseBackColor Then BackColor = EditorAppearance.Opaque(Properties.AppearanceFocused.BackColor)
         End Sub
 
         Protected Overrides Sub OnLeave(ByVal e As EventArgs)
