@@ -51,6 +51,14 @@ Public Module Harness
     ' vendor's host, which the program reaches through http_proxy.
     Public Sub EnsureServers()
         If servers.Count > 0 Then Return
+        ' Stand-ins left behind by a test run that was stopped before it could end them.
+        For Each p As Process In Process.GetProcessesByName("mono")
+            Try
+                Dim m = Text.RegularExpressions.Regex.Match(File.ReadAllText("/proc/" & p.Id & "/cmdline"), "sieuam-tests-(\d+)")
+                If m.Success AndAlso Not File.Exists("/proc/" & m.Groups(1).Value & "/cmdline") Then p.Kill()
+            Catch ex As Exception
+            End Try
+        Next
         Directory.CreateDirectory(Path.Combine(Root, "db"))
         Directory.CreateDirectory(Path.Combine(Root, "vendor", "Update", "Valdetia_sonic"))
         File.WriteAllText(Path.Combine(Root, "vendor", "Update", "Valdetia_sonic", "CheckUpdate.txt"), "9.0.0.0")
@@ -129,10 +137,12 @@ Public Module Dialogs
     Public ReadOnly FormActions As New Dictionary(Of Type, Action(Of Form))
     Private WithEvents poll As System.Windows.Forms.Timer
     Private ReadOnly textField As FieldInfo = GetType(MessageBox).GetNestedType("MessageBoxForm", BindingFlags.NonPublic).GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+    Private ReadOnly shownField As FieldInfo = GetType(Form).GetField("shown_raised", BindingFlags.NonPublic Or BindingFlags.Instance)
     Private ReadOnly buttonsField As FieldInfo = GetType(MessageBox).GetNestedType("MessageBoxForm", BindingFlags.NonPublic).GetField("buttons", BindingFlags.NonPublic Or BindingFlags.Instance)
 
     Public Sub Reset(ParamArray answers As DialogResult())
         If poll Is Nothing Then
+            Application.SetUnhandledExceptionMode(UnhandledExceptionMode.ThrowException)
             poll = New System.Windows.Forms.Timer With {.Interval = 50}
             poll.Start()
         End If
@@ -160,7 +170,7 @@ Public Module Dialogs
                 Dim b As Button = buttons.FirstOrDefault(Function(x) x IsNot Nothing AndAlso If(wanted = DialogResult.None, x.Text = "OK" OrElse x.Text = "Yes", x.Text = wanted.ToString()))
                 If b Is Nothing Then Throw New InvalidOperationException("No button " & wanted.ToString() & " on: " & Messages.Last())
                 b.PerformClick()
-            ElseIf f.Modal AndAlso FormActions.ContainsKey(f.GetType()) Then
+            ElseIf f.Modal AndAlso FormActions.ContainsKey(f.GetType()) AndAlso CBool(shownField.GetValue(f)) Then
                 Dim act As Action(Of Form) = FormActions(f.GetType())
                 FormActions.Remove(f.GetType())
                 act(f)
