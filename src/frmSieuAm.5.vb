@@ -267,7 +267,7 @@ Partial Public Class frmSieuAm
                 End If
             End If
             .lblSogan.Text = ts_tensogan4d
-            .lblSogan.ForeColor = Color.FromArgb(ts_colorsoganA, ts_colorsoganB, ts_colorsoganG, ts_colorsoganB)
+            .lblSogan.ForeColor = Color.FromArgb(ts_colorsoganA, ts_colorsoganR, ts_colorsoganG, ts_colorsoganB)
             If ts_sogan4d = 1 Then
                 .lblSogan.Visible = True
                 ' The 4D label goes 10 below the lowest image, so the pictures must be placed

@@ -29,7 +29,7 @@ Partial Public Class frmSieuAm
         objRp.lblChandoan.Text = "Chẩn đoán: " & txtChandoan.Text
 
         If txtTaiKham.Text = "" Then
-            objRp.lblDeNghi.Text = "Đề nghị: " & txtTaiKham.Text
+            objRp.lblDeNghi.Text = "Đề nghị: " & txtLoiDan.Text
         Else
             objRp.lblDeNghi.Text = "Đề nghị: " & txtLoiDan.Text & "; " & txtTaiKham.Text
         End If

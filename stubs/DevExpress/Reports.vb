@@ -673,9 +673,11 @@ Namespace DevExpress.XtraReports.UI
             Return New Global.System.Drawing.Font(f.FontFamily, f.SizeInPoints * 100.0F / 72.0F, f.Style, GraphicsUnit.Pixel)
         End Function
 
+        ''' <summary>Alignment from TextAlignment; text is not clipped to its box, so marks
+        ''' above capitals that the measured line height leaves out still print.</summary>
         Private Shared Function TextFormat(c As XRControl) As StringFormat
             Dim a = CInt(c.TextAlignment)
-            Return New StringFormat() With {
+            Return New StringFormat(StringFormatFlags.NoClip) With {
                 .LineAlignment = CType(a \ 4, StringAlignment),
                 .Alignment = If(a Mod 4 = 3, StringAlignment.Near, CType(a Mod 4, StringAlignment))}
         End Function
@@ -717,7 +719,8 @@ Namespace DevExpress.XtraReports.UI
             If TypeOf c Is XRLabel Then
                 Dim p = c.Padding.ToUnits()
                 Dim inner As New RectangleF(r.X + p(0), r.Y + p(1), r.Width - p(0) - p(2), r.Height - p(1) - p(3))
-                Using f = PxFont(c.Font), sf = TextFormat(c), br As New SolidBrush(c.ForeColor)
+                ' Text is drawn opaque, as GDI's text output ignores a colour's alpha.
+                Using f = PxFont(c.Font), sf = TextFormat(c), br As New SolidBrush(Color.FromArgb(255, c.ForeColor))
                     _g.DrawString(c.Text, f, br, inner, sf)
                 End Using
                 _page.Texts.Add(c.Text)
