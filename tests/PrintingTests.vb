@@ -146,4 +146,92 @@ Public Class PrintingTests
         End Using
         ClosePreviews()
     End Sub
+
+    ' Patient k with a sheet k of the given day (the program's own insert shapes).
+    Private Sub AddSheet(k As Integer, day As Date)
+        Dim ma = k.ToString("00000"), sp = k.ToString("00")
+        cls.ExeCuteNonquery("insert into tbl_benhnhan values(N'" & ma & "',N'Bệnh nhân " & k & "'," & k & ",N'Gò Quao',N'Nữ',N'09',N'',N't',N'',N'Làm ruộng',N'Kinh')")
+        cls.ExeCuteNonquery("insert into tbl_phieusieuam values('" & sp & "','" & ma & "','" & day.ToString("yyyy/M/d") & " 9:5:4','01',N'KL " & k & "',N'',N'','01','','','','',0,0,0,0,N'')")
+        cls.ExeCuteNonquery("insert into tbl_chitietphieusieuam values('01',N'Gan',N'Bình thường','" & sp & "',0,1)")
+    End Sub
+
+    Private Function Statistics(ParamArray days As Date()) As frmThongKeBenh
+        NewDatabase()
+        BehindLicenceCheck()
+        cls.LoadConfig() : cls.DocThamSo()
+        ts_myFont = New Font(ts_fontName, ts_fontsize) : ts_myFontrp = New Font(ts_fontNamerp, ts_fontsizerp)
+        cls.ExeCuteNonquery("insert into tbl_bacsi values('01',N'Trần Thị Bình')")
+        cls.ExeCuteNonquery("insert into tbl_mausieuam values('01',N'Siêu âm bụng',N'Bình thường',N'Không')")
+        For k = 1 To days.Length
+            AddSheet(k, days(k - 1))
+        Next
+        ClosePreviews()
+        Dialogs.Reset()
+        Dim f As New frmThongKeBenh
+        f.Show()
+        Return f
+    End Function
+
+    Private Shared Function GridNames(f As frmThongKeBenh) As String()
+        Return Enumerable.Range(0, f.GridView1.RowCount).Select(Function(i) CStr(f.GridView1.GetRowCellValue(i, "Họ tên"))).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub StatisticsOfAMonthFillTheGridAndPrintItsRows()
+        Using f = Statistics(#3/2/2026#, #4/1/2026#, #3/31/2026#, #3/5/2025#, #3/9/2026#)
+            Dim numbers As New Dictionary(Of Integer, String)
+            AddHandler f.GridView1.CustomDrawRowIndicator, Sub(s, e) numbers(e.RowHandle) = e.Info.DisplayText
+            f.cmdIn.PerformClick()
+            Assert.Equal({"Không có số liệu in"}, Dialogs.Messages)
+            Assert.Empty(wspeldedex.My.MyProject.Forms.frmMain.MdiChildren)
+
+            f.dThang.EditValue = #3/20/2026#
+            f.cmdXem.PerformClick()
+            Dialogs.Pump(200)
+            Assert.Equal({"Bệnh nhân 1", "Bệnh nhân 3", "Bệnh nhân 5"}, GridNames(f))
+            Assert.Equal({"1", "2", "3"}, {numbers(0), numbers(1), numbers(2)})
+
+            f.cmdIn.PerformClick()
+            Dim page = CType(Preview(), xtraBaoCaoBenh).Pages.Single()
+            Assert.Contains("Tháng 3 năm 2026", page.Texts)
+            Assert.Contains("Phòng khám ngoài giờ ABC", page.Texts)
+            Assert.Equal({"1|Bệnh nhân 1|1|Nữ|Gò Quao|09|03/02/2026|01|Siêu âm bụng|KL 1", "2|Bệnh nhân 3", "3|Bệnh nhân 5"},
+                         page.Rows.Select(Function(r, i) String.Join("|", If(i = 0, r, r.Take(2)))))
+            f.Close()
+        End Using
+        ClosePreviews()
+    End Sub
+
+    <Fact>
+    Public Sub StatisticsOfAPeriodCheckItsEndsAndRunOverPages()
+        Dim days = Enumerable.Range(1, 20).Select(Function(d) New Date(2026, 3, d)).Concat({#5/1/2026#, #1/1/2025#}).ToArray()
+        Using f = Statistics(days)
+            f.cobHinhThuc.SelectedIndex = 1
+            f.dTuNgay.EditValue = #3/5/2026# : f.dDenNgay.EditValue = #3/4/2026#
+            f.cmdXem.PerformClick()
+            Assert.Equal({"Ngày của giai đoạn báo cáo không hợp lệ"}, Dialogs.Messages)
+            Assert.Equal(0, f.GridView1.RowCount)
+
+            f.dDenNgay.EditValue = #4/30/2026#
+            f.cmdXem.PerformClick()
+            Assert.Equal(16, f.GridView1.RowCount)
+            f.cmdIn.PerformClick()
+            Dim rpt = CType(Preview(), xtraBaoCaoBenh)
+            Assert.Contains("Từ ngày 03/05/2026 đến 04/30/2026", rpt.Pages(0).Texts)
+            ' The rows of the grid over two pages: the header on each, numbers start again on each.
+            Assert.Equal(2, rpt.Pages.Count)
+            Assert.Equal(GridNames(f), rpt.Pages.SelectMany(Function(p) p.Rows).Select(Function(r) r(1)))
+            Assert.Equal("1", rpt.Pages(1).Rows(0)(0))
+            Assert.Contains("Số TT", rpt.Pages(1).Texts)
+            Assert.Contains("Lập bảng", rpt.Pages(1).Texts)
+            Assert.DoesNotContain("Lập bảng", rpt.Pages(0).Texts)
+
+            f.cobHinhThuc.SelectedIndex = 2
+            f.dNam.EditValue = #6/1/2026#
+            f.cmdXem.PerformClick()
+            Assert.Equal(21, f.GridView1.RowCount)
+            f.Close()
+        End Using
+        ClosePreviews()
+    End Sub
 End Class
