@@ -199,7 +199,7 @@ Namespace DevExpress.XtraEditors
         ' A text box takes no translucent colour: it is blended over the window colour instead.
         Public Function Opaque(ByVal c As Color) As Color
             Dim w As Color = SystemColors.Window
-            Return Color.FromArgb((c.R * c.A + w.R * (255 - c.A)) \ 255, (c.G * c.A + w.G * (255 - c.A)) \ 255, (c.B * c.A + w.B * (255 - c.A)) \ 255)
+            Return Color.FromArgb((CInt(c.R) * c.A + w.R * (255 - c.A)) \ 255, (CInt(c.G) * c.A + w.G * (255 - c.A)) \ 255, (CInt(c.B) * c.A + w.B * (255 - c.A)) \ 255)
         End Function
 
         ' Applies the editor's own appearance, and the focused one while it has the focus.
