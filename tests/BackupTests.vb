@@ -30,7 +30,6 @@ Public Class BackupTests
             AddHandler f.FormClosed, Sub() closed = True
             Dim h As IntPtr = f.Handle
             f.mnKetThuc.PerformClick()
-            Dialogs.Pump(100)
             Assert.Equal(Question, Dialogs.Messages(0))
             Return closed
         End Using
