@@ -104,6 +104,17 @@ Public Class SheetsTests
         Dialogs.Pump(50)
     End Sub
 
+    Private Shared Function Grid() As DataGridView
+        Return Sa.gv.Controls.OfType(Of DataGridView)().Single()
+    End Function
+
+    ' Text typed into the focused findings cell, then Enter.
+    Private Shared Sub TypeInCell(ByVal text As String)
+        Sa.GridView1.ShowEditor()
+        Grid().EditingControl.Text = text
+        Press(Keys.Enter)
+    End Sub
+
     Private Function Lines(ByVal sp As String) As String
         Dim t = db.GetTable("select mamota, diengiai, stt from tbl_chitietphieusieuam where sophieu='" & sp & "' order by stt")
         Return String.Join("|", t.Rows.Cast(Of DataRow)().Select(Function(r) r(0) & ":" & r(1) & ":" & r(2)))
@@ -154,13 +165,11 @@ Public Class SheetsTests
         Press(Keys.Enter)
         Assert.True(Sa.txtChandoan.Focused)
         Press(Keys.Enter)
-        Dim g = Sa.gv.Controls.OfType(Of DataGridView)().Single()
-        Assert.True(g.IsCurrentCellInEditMode)
-        Assert.Equal(New Point(2, 0), g.CurrentCellAddress)
-        g.EditingControl.Text = "gan to. bờ đều"
-        Press(Keys.Enter)
+        Assert.Equal(New Point(2, 0), Grid().CurrentCellAddress)
+        Assert.True(Grid().IsCurrentCellInEditMode)
+        TypeInCell("gan to")
         Assert.Equal(1, Sa.GridView1.FocusedRowHandle)
-        Assert.Equal("Gan to. Bờ đều", Sa.GridView1.GetRowCellValue(0, "Diễn giải"))
+        Assert.Equal("Gan to", Sa.GridView1.GetRowCellValue(0, "Diễn giải"))
         Press(Keys.Enter)
         Press(Keys.Enter)
         Assert.True(Sa.txtKetLuan.Focused)
@@ -170,6 +179,18 @@ Public Class SheetsTests
         Assert.True(Sa.txtTaiKham.Focused)
         Press(Keys.Enter)
         Assert.True(Sa.cmdChup.Focused)
+    End Sub
+
+    <Fact>
+    Public Sub DienGiaiTakesCapitalsAtItsStartAndAfterEachFullStop()
+        Prepare()
+        Open(Dk.cmdSieuAm)
+        Sa.txtChandoan.Focus()
+        Press(Keys.Enter)
+        TypeInCell("gan to. bờ đều.  nhu mô sáng")
+        TypeInCell("- không to")
+        TypeInCell("kt 1.5 cm. đều")
+        Assert.Equal({"Gan to. Bờ đều.  nhu mô sáng", "- Không to", "Kt 1.5 cm. Đều"}, Enumerable.Range(0, 3).Select(Function(i) Sa.GridView1.GetRowCellValue(i, "Diễn giải")))
     End Sub
 
     <Fact>
@@ -335,6 +356,10 @@ Public Class SheetsTests
         Open(Dk.cmdSieuAm)
         Fill()
         Sa.cmdLuu.PerformClick()
+        Directory.Delete(folder)
+        Sa.cmdXoa.PerformClick()
+        Assert.Equal("Đường dẫn lưu hình không tồn tại", Dialogs.LastMessage)
+        Directory.CreateDirectory(folder)
         ' Mono's Yes/No box: its No button carries DialogResult.Cancel, its Yes button None (the
         ' answer Dialogs gives when none is queued).
         Dialogs.Reset(DialogResult.Cancel)
@@ -350,8 +375,7 @@ Public Class SheetsTests
         Assert.False(Sa.chkChon2.Checked)
         Assert.Equal("", Sa.txtSoPhieu.Text)
         Assert.Equal(0, Dk.GridView2.RowCount)
-        Sa.cmdSua.PerformClick()
-        Assert.False(Sa.cmdSua.Enabled)
+        Assert.False(Sa.cmdSua.Enabled OrElse Sa.cmdXoa.Enabled)
     End Sub
 
     <Fact>
