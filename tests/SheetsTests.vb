@@ -69,31 +69,36 @@ Public Class SheetsTests
     End Sub
 
     ' frmDangKy's Siêu âm or Xem kết quả, then the live picture's first frame.
-    Private Sub Open(ByVal button As Button)
+    Private Shared Sub Open(ByVal button As Button)
         button.PerformClick()
-        Dim until = Now.AddSeconds(5)
+        NextFrame()
+        Dialogs.Pump(100)
+    End Sub
+
+    ' Lets the form run until the live picture shows a new frame.
+    Private Shared Sub NextFrame()
+        Dim img = Sa.pHinh.Image, until = Now.AddSeconds(5)
         Do
-            Dialogs.Pump(50)
-        Loop Until Sa.pHinh.Image IsNot Nothing OrElse Now > until
+            Dialogs.Pump(20)
+        Loop While Sa.pHinh.Image Is img AndAlso Now < until
     End Sub
 
     ' Chẩn đoán filled, two pictures taken, the second ticked.
     Private Sub Fill()
         Sa.txtChandoan.Text = "Đau bụng"
-        Sa.cmdChup.PerformClick() : Dialogs.Pump(150)
+        Sa.cmdChup.PerformClick() : NextFrame()
         Sa.cmdChup.PerformClick() : Dialogs.Pump(50)
         Sa.chkChon2.Checked = True
     End Sub
 
     ' A saved sheet chosen in the patient's history and opened with Xem kết quả.
     Private Sub Reopen()
-        Dim g = Dk.gv2.Controls.OfType(Of DataGridView)().Single()
         Dk.GridView2.FocusedRowHandle = 0
-        GetType(DataGridView).GetMethod("OnCellMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, {New DataGridViewCellMouseEventArgs(0, 0, 5, 5, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))})
+        GetType(DataGridView).GetMethod("OnCellMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Inner(Dk.gv2), {New DataGridViewCellMouseEventArgs(0, 0, 5, 5, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))})
         Open(Dk.cmdXemKQ)
     End Sub
 
-    ' A key pressed on the focused control, as the message loop hands it on.
+    ' A key pressed on the focused control (WM_KEYDOWN), as the message loop hands it on.
     Private Shared Sub Press(ByVal k As Keys)
         Dim c As Control = Sa
         While TypeOf c Is ContainerControl AndAlso CType(c, ContainerControl).ActiveControl IsNot Nothing
@@ -104,19 +109,21 @@ Public Class SheetsTests
         Dialogs.Pump(50)
     End Sub
 
-    Private Shared Function Grid() As DataGridView
-        Return Sa.gv.Controls.OfType(Of DataGridView)().Single()
+    ' The DataGridView inside a grid.
+    Private Shared Function Inner(ByVal gc As Control) As DataGridView
+        Return gc.Controls.OfType(Of DataGridView)().Single()
     End Function
 
     ' Text typed into the focused findings cell, then Enter.
     Private Shared Sub TypeInCell(ByVal text As String)
         Sa.GridView1.ShowEditor()
-        Grid().EditingControl.Text = text
+        Inner(Sa.gv).EditingControl.Text = text
         Press(Keys.Enter)
     End Sub
 
-    Private Function Lines(ByVal sp As String) As String
-        Dim t = db.GetTable("select mamota, diengiai, stt from tbl_chitietphieusieuam where sophieu='" & sp & "' order by stt")
+    ' The saved findings of every sheet (the tests save one).
+    Private Function Lines() As String
+        Dim t = db.GetTable("select mamota, diengiai, stt from tbl_chitietphieusieuam order by sophieu, stt")
         Return String.Join("|", t.Rows.Cast(Of DataRow)().Select(Function(r) r(0) & ":" & r(1) & ":" & r(2)))
     End Function
 
@@ -165,8 +172,8 @@ Public Class SheetsTests
         Press(Keys.Enter)
         Assert.True(Sa.txtChandoan.Focused)
         Press(Keys.Enter)
-        Assert.Equal(New Point(2, 0), Grid().CurrentCellAddress)
-        Assert.True(Grid().IsCurrentCellInEditMode)
+        Assert.Equal(New Point(2, 0), Inner(Sa.gv).CurrentCellAddress)
+        Assert.True(Inner(Sa.gv).IsCurrentCellInEditMode)
         TypeInCell("gan to")
         Assert.Equal(1, Sa.GridView1.FocusedRowHandle)
         Assert.Equal("Gan to", Sa.GridView1.GetRowCellValue(0, "Diễn giải"))
@@ -201,7 +208,7 @@ Public Class SheetsTests
         For i = 0 To 3
             Sa.cmdChup.PerformClick()
             Assert.Same(Sa.pHinh.Image, slots(i).Image)
-            Dialogs.Pump(150)
+            NextFrame()
         Next
         Assert.Equal(4, slots.Select(Function(p) p.Image).Distinct().Count())
         Assert.Empty(Dialogs.Messages)
@@ -260,7 +267,7 @@ Public Class SheetsTests
         Assert.Equal({"01", "01", "01", "Chưa phát hiện bất thường", "Tái khám sau 6 tháng", "Sau 1 tháng", "02", "01_01.jpg", "01_02.jpg", "", "", "0", "1", "0", "0", "Đau bụng"},
                      {"sophieu", "mabn", "mamau", "ketluan", "loidan", "hentaikham", "mabs", "hinh1", "hinh2", "hinh3", "hinh4", "chonhinh1", "chonhinh2", "chonhinh3", "chonhinh4", "chandoan"}.Select(Function(c) r(c).ToString()))
         Assert.Equal(Now.Date, CDate(r("ngayk")).Date)
-        Assert.Equal("01:Bờ đều:0|02:To độ 1:1|03:Không sỏi:2", Lines("01"))
+        Assert.Equal("01:Bờ đều:0|02:To độ 1:1|03:Không sỏi:2", Lines())
         Assert.True(Saved("01_01.jpg") AndAlso Saved("01_02.jpg") AndAlso Not Saved("01_03.jpg"))
         Using b = AForge.Imaging.Image.FromFile(ts_pathhinh & "\01_02.jpg")
             Assert.Equal(New Size(640, 480), b.Size)
@@ -315,14 +322,14 @@ Public Class SheetsTests
         Assert.Equal("01_01.jpg,01_02.jpg,01_03.jpg,", String.Join(",", {r("hinh1"), r("hinh2"), r("hinh3"), r("hinh4")}))
         Assert.Equal("0,1,1,0", String.Join(",", {r("chonhinh1"), r("chonhinh2"), r("chonhinh3"), r("chonhinh4")}))
         Assert.True(Saved("01_01.jpg") AndAlso Saved("01_03.jpg") AndAlso Not Saved("01_04.jpg"))
-        Assert.Equal("01:Gan to:0|02:Không to:1|03:Không sỏi:2", Lines("01"))
+        Assert.Equal("01:Gan to:0|02:Không to:1|03:Không sỏi:2", Lines())
         Reopen()
         Sa.cmdXoa1.PerformClick() : Sa.cmdXoa3.PerformClick()
         Sa.cmdLuu.PerformClick()
         Assert.False(Saved("01_01.jpg") OrElse Saved("01_03.jpg"))
         Assert.True(Saved("01_02.jpg"))
         Assert.Equal("1", db.ExeCuteScalar("select count(*) from tbl_phieusieuam"))
-        Assert.Equal(3, Lines("01").Split("|"c).Length)
+        Assert.Equal(3, Lines().Split("|"c).Length)
     End Sub
 
     <Fact>
@@ -369,7 +376,7 @@ Public Class SheetsTests
         Sa.cmdXoa.PerformClick()
         Assert.Equal("Bạn có chắc xóa mẫu siêu âm này không?", Dialogs.LastMessage)
         Assert.Equal("0", db.ExeCuteScalar("select count(*) from tbl_phieusieuam"))
-        Assert.Equal("", Lines("01"))
+        Assert.Equal("", Lines())
         Assert.False(Saved("01_01.jpg") OrElse Saved("01_02.jpg"))
         Assert.Null(Sa.pHinh2.Image)
         Assert.False(Sa.chkChon2.Checked)
@@ -391,9 +398,7 @@ Public Class SheetsTests
         Sa.cobThietBi.SelectedIndex = 1
         Sa.cmdViewHinh.PerformClick()
         Assert.Equal("Stand-in Test Camera 2 - Properties", page)
-        Dim first = Sa.pHinh.Image
-        Dialogs.Pump(200)
-        Assert.NotSame(first, Sa.pHinh.Image)
+        NextFrame()
         Dim px = CType(Sa.pHinh.Image, Bitmap).GetPixel(1, Sa.pHinh.Image.Height - 2)
         Assert.True(px.G > px.B, "the second device's green picture")
     End Sub
