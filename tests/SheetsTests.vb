@@ -24,7 +24,7 @@ Public Class SheetsTests
         End Get
     End Property
 
-    ' A fresh database (with two doctors and two templates unless told), an image folder, the
+    ' A fresh database (with two doctors and three templates unless told), an image folder, the
     ' settings read as frmMain's start reads them, frmMain's window, frmDangKy opened from its menu
     ' and a patient saved there.
     Private Sub Prepare(Optional ByVal seed As Boolean = True)
@@ -53,6 +53,7 @@ Public Class SheetsTests
         db.ExeCuteNonquery("insert into tbl_bacsi values('02',N'Lê Văn Cường')")
         db.ExeCuteNonquery("insert into tbl_mausieuam values('01',N'BỤNG TỔNG QUÁT',N'Chưa phát hiện bất thường',N'Tái khám sau 6 tháng')")
         db.ExeCuteNonquery("insert into tbl_mausieuam values('02',N'TUYẾN GIÁP',N'Tuyến giáp bình thường',N'')")
+        db.ExeCuteNonquery("insert into tbl_mausieuam values('03',N'KHÁC',N'',N'')")
         db.ExeCuteNonquery("insert into tbl_chitietmausieuam values('01',N'Gan',N'Bờ đều',N'01',1,1)")
         db.ExeCuteNonquery("insert into tbl_chitietmausieuam values('02',N'Lách',N'Không to',N'01',2,1)")
         db.ExeCuteNonquery("insert into tbl_chitietmausieuam values('03',N'Thận',N'Không sỏi',N'01',3,1)")
@@ -186,6 +187,10 @@ Public Class SheetsTests
         Assert.True(Sa.txtTaiKham.Focused)
         Press(Keys.Enter)
         Assert.True(Sa.cmdChup.Focused)
+        Sa.cobTenMau.SelectedIndex = 2
+        Sa.txtChandoan.Focus()
+        Press(Keys.Enter)
+        Assert.True(Sa.txtKetLuan.Focused, "a template without findings")
     End Sub
 
     <Fact>
