@@ -372,12 +372,10 @@ Public Class SheetsTests
         Sa.cmdXoa.PerformClick()
         Assert.Equal("Đường dẫn lưu hình không tồn tại", Dialogs.LastMessage)
         Directory.CreateDirectory(folder)
-        ' Mono's Yes/No box: its No button carries DialogResult.Cancel, its Yes button None (the
-        ' answer Dialogs gives when none is queued).
-        Dialogs.Reset(DialogResult.Cancel)
+        Dialogs.Reset(DialogResult.No)
         Sa.cmdXoa.PerformClick()
         Assert.Equal("1", db.ExeCuteScalar("select count(*) from tbl_phieusieuam"))
-        Dialogs.Reset()
+        Dialogs.Reset(DialogResult.Yes)
         Sa.cmdXoa.PerformClick()
         Assert.Equal("Bạn có chắc xóa mẫu siêu âm này không?", Dialogs.LastMessage)
         Assert.Equal("0", db.ExeCuteScalar("select count(*) from tbl_phieusieuam"))
