@@ -198,8 +198,8 @@ Namespace DevExpress.XtraEditors
     Friend Module EditorAppearance
         ' A text box takes no translucent colour: it is blended over the window colour instead.
         Public Function Opaque(ByVal c As Color) As Color
-            Dim w As Color = SystemColors.Window
-            Return Color.FromArgb((c.R * c.A + w.R * (255 - c.A)) \ 255, (c.G * c.A + w.G * (255 - c.A)) \ 255, (c.B * c.A + w.B * (255 - c.A)) \ 255)
+            Dim w As Color = SystemColors.Window, a As Integer = c.A
+            Return Color.FromArgb((c.R * a + w.R * (255 - a)) \ 255, (c.G * a + w.G * (255 - a)) \ 255, (c.B * a + w.B * (255 - a)) \ 255)
         End Function
 
         ' Applies the editor's own appearance, and the focused one while it has the focus.
