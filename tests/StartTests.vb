@@ -79,4 +79,16 @@ Public Class StartTests
             File.WriteAllText(published, "9.0.0.0")
         End Try
     End Sub
+
+    <Fact>
+    Public Sub TheAboutBoxChecksForUpdates()
+        EnsureServers()
+        Using about As New frmGioiThieu
+            about.Show()
+            Dialogs.Reset()
+            about.cmdChekUpdate.PerformClick()
+            Assert.Equal({"Không tìm thấy bản cập nhật mới"}, Dialogs.Messages)
+            Assert.Equal("Version: 9.0.0.0", about.LabelVersion.Text)
+        End Using
+    End Sub
 End Class
