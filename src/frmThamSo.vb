@@ -157,8 +157,8 @@ Public Class frmThamSo
         GridView1.OptionsView.ShowAutoFilterRow = True
         ' Must run before the next line, which shows ts_tendonvi as reloaded here.
         cls.DocThamSo()
-        ' The status item is found by position, so it must stay second in frmMain.StatusStrip1.
-        frmMain.StatusStrip1.Items(1).Text = "Cấp cho: " + ts_tendonvi
+        ' The status item is found by position: the first of frmMain.StatusStrip1.
+        frmMain.StatusStrip1.Items(0).Text = "Cấp cho: " + ts_tendonvi
     End Sub
 
     Private Sub GridView1_CustomDrawRowIndicator(ByVal sender As System.Object, ByVal e As DevExpress.XtraGrid.Views.Grid.RowIndicatorCustomDrawEventArgs) Handles GridView1.CustomDrawRowIndicator
