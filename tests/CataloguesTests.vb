@@ -68,16 +68,17 @@ Public Class CataloguesTests
     End Sub
 
     ' A click on a nav bar link.
-    Private Shared Sub ClickLink(ByVal bar As Control, ByVal caption As String)
+    Private Shared Function ClickLink(ByVal bar As Control, ByVal caption As String) As Boolean
         For Each c As Control In bar.Controls
             Dim l As LinkLabel = TryCast(c, LinkLabel)
             If l IsNot Nothing AndAlso l.Text = caption Then
                 GetType(LinkLabel).GetMethod("OnLinkClicked", Flags).Invoke(l, {New LinkLabelLinkClickedEventArgs(l.Links(0))})
-                Return
+                Return True
             End If
-            If c.HasChildren Then ClickLink(c, caption)
+            If ClickLink(c, caption) Then Return True
         Next
-    End Sub
+        Return False
+    End Function
 
     Private Shared Function RowOf(ByVal view As DevExpress.XtraGrid.Views.Grid.GridView, ByVal field As String, ByVal value As String) As Integer
         For i As Integer = 0 To view.RowCount - 1
@@ -102,20 +103,27 @@ Public Class CataloguesTests
         Assert.Equal(Color.DarkRed, m.StatusStrip1.Items(4).BackColor)
         Assert.Equal("Arial", ts_fontName)
         Assert.Same(ts_myFont, m.mnStrip.Font)
+        ' Each form opens from its nav bar link and from its menu item as a child of the main window.
         Dim fs As wspeldedex.My.MyProject.MyForms = wspeldedex.My.MyProject.Forms
-        Dim links As New Dictionary(Of String, Func(Of Form)) From {
-            {"Tham số hệ thống", Function() fs.frmThamSo}, {"Mẫu siêu âm", Function() fs.frmMauSieuAm},
-            {"Chi tiết mẫu siêu âm", Function() fs.frmChiTietMauSieuAm}, {"Bác sĩ", Function() fs.frmBacSi},
-            {"Khai báo địa chỉ", Function() fs.frmDiaChi}, {"Siêu âm", Function() fs.frmDangKy}, {"Báo cáo bệnh", Function() fs.frmThongKeBenh}}
-        For Each l As KeyValuePair(Of String, Func(Of Form)) In links
-            ClickLink(m.barLeft, l.Key)
-            Assert.Same(m, l.Value.Invoke().MdiParent)
-            Assert.False(fs.frmFlash.Visible)
-        Next
-        For Each mn As ToolStripMenuItem In {m.mnThamSo, m.mnMauSieuAm, m.mnChiTietMau, m.mnBacSi, m.mnDiaChi, m.mnSieuAm, m.mnBaoCaoBenh}
-            mn.PerformClick()
+        Dim joins As New List(Of Tuple(Of String, ToolStripMenuItem, Func(Of Form))) From {
+            Tuple.Create("Tham số hệ thống", m.mnThamSo, New Func(Of Form)(Function() fs.frmThamSo)),
+            Tuple.Create("Mẫu siêu âm", m.mnMauSieuAm, New Func(Of Form)(Function() fs.frmMauSieuAm)),
+            Tuple.Create("Chi tiết mẫu siêu âm", m.mnChiTietMau, New Func(Of Form)(Function() fs.frmChiTietMauSieuAm)),
+            Tuple.Create("Bác sĩ", m.mnBacSi, New Func(Of Form)(Function() fs.frmBacSi)),
+            Tuple.Create("Khai báo địa chỉ", m.mnDiaChi, New Func(Of Form)(Function() fs.frmDiaChi)),
+            Tuple.Create("Siêu âm", m.mnSieuAm, New Func(Of Form)(Function() fs.frmDangKy)),
+            Tuple.Create("Báo cáo bệnh", m.mnBaoCaoBenh, New Func(Of Form)(Function() fs.frmThongKeBenh))}
+        For Each j As Tuple(Of String, ToolStripMenuItem, Func(Of Form)) In joins
+            j.Item2.PerformClick()
+            Dim first As Form = j.Item3.Invoke()
+            Assert.Same(m, first.MdiParent)
+            first.Close()
+            Assert.True(ClickLink(m.barLeft, j.Item1))
+            Assert.NotSame(first, j.Item3.Invoke())
+            Assert.Same(m, j.Item3.Invoke().MdiParent)
         Next
         Assert.Equal(7, m.MdiChildren.Length)
+        Assert.DoesNotContain(Application.OpenForms.Cast(Of Form)(), Function(f) TypeOf f Is frmFlash)
         Dim client As MdiClient = m.Controls.OfType(Of MdiClient)().First()
         Dim left As Integer = client.Left
         m.mnAnMenuTrai.PerformClick()
@@ -128,7 +136,7 @@ Public Class CataloguesTests
         ' never shown has no handle and would close without asking.
         Assert.NotEqual(IntPtr.Zero, m.Handle)
         Dialogs.Reset(No)
-        ClickLink(m.barLeft, "Thoát")
+        Assert.True(ClickLink(m.barLeft, "Thoát"))
         Assert.True(m.IsDisposed)
         Assert.StartsWith("Thoát khỏi chương trình", Dialogs.LastMessage)
     End Sub
