@@ -384,14 +384,16 @@ Public Class CataloguesTests
         Dim t As frmThamSo = Open(wspeldedex.My.MyProject.Forms.frmThamSo)
         Dim fontForm As Type = GetType(CommonDialog).GetNestedType("DialogForm", BindingFlags.NonPublic)
         Dim shown As String = Nothing
-        ' The font dialog: the font and the size chosen in its lists, then OK.
-        Dim pick As Func(Of String, Action(Of Form)) = Function(font) Sub(d) d.BeginInvoke(New MethodInvoker(
+        Dim chosen As New List(Of String)
+        ' The font dialog: a font (the last but n of its list) and a size chosen in its lists, then OK.
+        Dim pick As Func(Of Integer, String, Action(Of Form)) = Function(n, size) Sub(d) d.BeginInvoke(New MethodInvoker(
             Sub()
-                For Each l As ListBox In d.Controls.OfType(Of ListBox)()
-                    For Each v As String In font.Split(","c)
-                        If l.FindStringExact(v) >= 0 Then l.SelectedIndex = l.FindStringExact(v)
-                    Next
-                Next
+                Dim lists As List(Of ListBox) = d.Controls.OfType(Of ListBox)().ToList()
+                Dim sizes As ListBox = lists.First(Function(l) l.FindStringExact(size) >= 0)
+                Dim fonts As ListBox = lists.First(Function(l) l IsNot sizes AndAlso l.FindStringExact("Regular") < 0)
+                fonts.SelectedIndex = fonts.Items.Count - 1 - n
+                sizes.SelectedIndex = sizes.FindStringExact(size)
+                chosen.Add(fonts.Text)
                 d.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
             End Sub))
         Dialogs.FormActions(GetType(frmCauHinh)) = Sub(x) x.BeginInvoke(New MethodInvoker(
@@ -401,9 +403,9 @@ Public Class CataloguesTests
                 c.colorMtext.Color = Color.FromArgb(255, 200, 220, 240)
                 c.colorMGrid.Color = Color.FromArgb(255, 10, 120, 200)
                 c.colorTieuDe.Color = Color.FromArgb(255, 180, 0, 0)
-                Dialogs.FormActions(fontForm) = pick("Noto Mono,12")
+                Dialogs.FormActions(fontForm) = pick(0, "12")
                 c.cmdChon.PerformClick()
-                Dialogs.FormActions(fontForm) = pick("P052,16")
+                Dialogs.FormActions(fontForm) = pick(1, "16")
                 c.cmdChonrp.PerformClick()
                 c.txtRong.Text = "400" : c.txtCao.Text = "320"
                 c.chkSogan4d.Checked = False : c.chkAnSophieu.Checked = True
@@ -415,8 +417,9 @@ Public Class CataloguesTests
         Assert.Equal("Chập nhật thành công", Dialogs.LastMessage)
         Dim cfg As Dictionary(Of String, String) = db.GetTable("select macf, gt from tbl_config").Rows.Cast(Of DataRow)().ToDictionary(Function(r) CStr(r(0)).ToLower(), Function(r) CStr(r(1)))
         Assert.Equal({"200", "220", "240", "10", "120", "200", "180", "0"}, {cfg("colortextr"), cfg("colortextg"), cfg("colortextb"), cfg("colorgridr"), cfg("colorgridg"), cfg("colorgridb"), cfg("colortieuder"), cfg("colortieudeb")})
-        Assert.Equal({"Noto Mono", "12", "P052", "16", "400", "320", "0", "1"}, {cfg("fontname"), cfg("fontsize"), cfg("fontnamerp"), cfg("fontsizerp"), cfg("sizewith"), cfg("sizeheight"), cfg("sogan4d"), cfg("ansophieurp")})
-        Assert.Equal({"Noto Mono", "P052"}, {ts_myFont.Name, ts_myFontrp.Name})
+        Assert.Equal(2, chosen.Distinct().Count())
+        Assert.Equal({chosen(0), "12", chosen(1), "16", "400", "320", "0", "1"}, {cfg("fontname"), cfg("fontsize"), cfg("fontnamerp"), cfg("fontsizerp"), cfg("sizewith"), cfg("sizeheight"), cfg("sogan4d"), cfg("ansophieurp")})
+        Assert.Equal({chosen(0), chosen(1)}, {ts_myFont.Name, ts_myFontrp.Name})
         Assert.Equal(180, ts_colortieudeR)
         Assert.Same(ts_myFont, t.Font)
         Assert.Equal(Color.FromArgb(255, 10, 120, 200), t.GridView1.Appearance.FocusedRow.BackColor)
