@@ -132,13 +132,16 @@ Public Class CataloguesTests
         m.mnAnMenuTrai.PerformClick()
         Assert.False(m.mnAnMenuTrai.Checked)
         Assert.Equal(left, client.Left)
-        ' Exit asks about a backup (the other developer's); No closes the window. A window that was
-        ' never shown has no handle and would close without asking.
-        Assert.NotEqual(IntPtr.Zero, m.Handle)
-        Dialogs.Reset(No)
-        Assert.True(ClickLink(m.barLeft, "Thoát"))
-        Assert.True(m.IsDisposed)
-        Assert.StartsWith("Thoát khỏi chương trình", Dialogs.LastMessage)
+        ' Thoát (nav bar and menu) and Kết thúc ask about a backup (the other developer's); No closes
+        ' the window. A window that was never shown has no handle and would close without asking.
+        For Each quit As Action(Of frmMain) In {Sub(w As frmMain) ClickLink(w.barLeft, "Thoát"), Sub(w As frmMain) w.mnThoat.PerformClick(), Sub(w As frmMain) w.mnKetThuc.PerformClick()}
+            Dim w As frmMain = fs.frmMain
+            Assert.NotEqual(IntPtr.Zero, w.Handle)
+            Dialogs.Reset(No)
+            quit(w)
+            Assert.True(w.IsDisposed)
+            Assert.StartsWith("Thoát khỏi chương trình", Dialogs.LastMessage)
+        Next
     End Sub
 
     <Fact>
