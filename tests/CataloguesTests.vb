@@ -10,10 +10,7 @@ Public Class CataloguesTests
     Implements IDisposable
 
     Private ReadOnly db As New ClsDuLieu
-    ' Answers to queue for Dialogs as Mono's message boxes take them: the harness clicks the button
-    ' whose DialogResult is queued, and of a box's buttons Mono gives one only to its cancel button
-    ' (No on Yes/No boxes): None picks the first button (OK, Yes), Cancel picks No.
-    Private Const Yes As DialogResult = DialogResult.None, No As DialogResult = DialogResult.Cancel
+    Private Const Yes As DialogResult = DialogResult.Yes, No As DialogResult = DialogResult.No
     Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
 
     ' A fresh database and the state frmMain's start leaves behind the licence check.
