@@ -354,6 +354,17 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
 
+        ' Empty text clears the choice (Mono's drop-down list keeps its item for a text it does not hold).
+        Public Overrides Property Text As String
+            Get
+                Return MyBase.Text
+            End Get
+            Set(value As String)
+                If String.IsNullOrEmpty(value) Then SelectedIndex = -1
+                MyBase.Text = value
+            End Set
+        End Property
+
         Protected Overrides Sub OnEnter(ByVal e As EventArgs)
             MyBase.OnEnter(e)
             If Properties.AppearanceFocused.Options.UseBackColor Then BackColor = Properties.AppearanceFocused.BackColor
@@ -462,6 +473,16 @@ Namespace DevExpress.XtraEditors
                                                EditorAppearance.Apply(Me, Properties, Color.Transparent)
                                            End Sub
         End Sub
+
+        ' Set through CheckState, so CheckStateChanged is raised too (Mono's Checked raises only CheckedChanged).
+        Public Shadows Property Checked As Boolean
+            Get
+                Return MyBase.Checked
+            End Get
+            Set(value As Boolean)
+                CheckState = If(value, CheckState.Checked, CheckState.Unchecked)
+            End Set
+        End Property
 
         Protected Overrides Sub OnCheckedChanged(ByVal e As EventArgs)
             If Checked AndAlso Properties.CheckStyle = CheckStyles.Radio AndAlso Parent IsNot Nothing Then
