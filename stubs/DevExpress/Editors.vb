@@ -495,8 +495,10 @@ Namespace DevExpress.XtraEditors
             MyBase.OnCheckedChanged(e)
         End Sub
 
+        ' The check glyph and the whole caption, one line high (Mono's own preferred size is too small to draw the text).
         Public Function CalcBestSize() As Size
-            Return GetPreferredSize(Size.Empty)
+            Dim t = TextRenderer.MeasureText(Text, Font)
+            Return New Size(t.Width + 20, t.Height + 4)
         End Function
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
@@ -506,11 +508,13 @@ Namespace DevExpress.XtraEditors
         End Sub
     End Class
 
+    ' Sized to its text, as DevExpress's label is by default.
     Public Class LabelControl
         Inherits Label
         Public ReadOnly Property Appearance As New AppearanceObject
 
         Public Sub New()
+            AutoSize = True
             AddHandler Appearance.Changed, Sub() Appearance.ApplyTo(Me)
         End Sub
     End Class
