@@ -400,6 +400,7 @@ Namespace DevExpress.XtraEditors
 
         Private Sub ShowValue()
             CustomFormat = If(_empty, " ", If(Properties.Mask.EditMask <> "", Properties.Mask.EditMask, "dd/MM/yyyy"))
+            Invalidate() ' Mono does not repaint for a new format
         End Sub
 
         Public Property EditValue As Object
