@@ -33,11 +33,11 @@ Public Class PatientsTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        ts_dongform = True
+        ts_dongform = True ' no backup question from the main window
         For Each o In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
             o.Dispose()
         Next
-        ts_macdinhgt = 0
+        ts_dongform = False : ts_macdinhgt = 0
     End Sub
 
     Private Sub AddPatient(ByVal ma As String, ByVal ten As String)
@@ -87,6 +87,13 @@ Public Class PatientsTests
         Assert.Equal("", f.dNgayLoc.Text)
         f.cmdXem.PerformClick()
         Assert.Equal(3, f.GridView1.RowCount)
+        ' The auto-filter box over Họ tên keeps the names that contain its text and clears the choice.
+        ClickRow(f.gv1, 1)
+        Dim g = f.gv1.Controls.OfType(Of DataGridView)().Single()
+        g.Controls.OfType(Of TextBox)().Single(Function(b) b.Visible AndAlso b.Left > g.GetColumnDisplayRectangle(1, False).Left AndAlso b.Left < g.GetColumnDisplayRectangle(1, False).Right).Text = "văn"
+        Assert.Equal("03,01", Rows(f.GridView1, "Mã BN"))
+        Assert.Equal("", f.txtMaBN.Text)
+        Assert.False(f.cmdSuaBN.Enabled OrElse f.cmdXoaBN.Enabled)
     End Sub
 
     <Fact>
