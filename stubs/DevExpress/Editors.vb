@@ -360,6 +360,17 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
 
+        ' Empty text clears the choice (Mono's drop-down list keeps its item for a text it does not hold).
+        Public Overrides Property Text As String
+            Get
+                Return MyBase.Text
+            End Get
+            Set(value As String)
+                If String.IsNullOrEmpty(value) Then SelectedIndex = -1
+                MyBase.Text = value
+            End Set
+        End Property
+
         Protected Overrides Sub OnEnter(ByVal e As EventArgs)
             MyBase.OnEnter(e)
             If Properties.AppearanceFocused.Options.UseBackColor Then BackColor = EditorAppearance.Opaque(Properties.AppearanceFocused.BackColor)
@@ -395,6 +406,7 @@ Namespace DevExpress.XtraEditors
 
         Private Sub ShowValue()
             CustomFormat = If(_empty, " ", If(Properties.Mask.EditMask <> "", Properties.Mask.EditMask, "dd/MM/yyyy"))
+            Invalidate() ' Mono does not repaint for a new format
         End Sub
 
         Public Property EditValue As Object
@@ -469,6 +481,16 @@ Namespace DevExpress.XtraEditors
                                            End Sub
         End Sub
 
+        ' Set through CheckState, so CheckStateChanged is raised too (Mono's Checked raises only CheckedChanged).
+        Public Shadows Property Checked As Boolean
+            Get
+                Return MyBase.Checked
+            End Get
+            Set(value As Boolean)
+                CheckState = If(value, CheckState.Checked, CheckState.Unchecked)
+            End Set
+        End Property
+
         Protected Overrides Sub OnCheckedChanged(ByVal e As EventArgs)
             If Checked AndAlso Properties.CheckStyle = CheckStyles.Radio AndAlso Parent IsNot Nothing Then
                 For Each c As Control In Parent.Controls
@@ -480,8 +502,10 @@ Namespace DevExpress.XtraEditors
             MyBase.OnCheckedChanged(e)
         End Sub
 
+        ' The check glyph and the whole caption, one line high (Mono's own preferred size is too small to draw the text).
         Public Function CalcBestSize() As Size
-            Return GetPreferredSize(Size.Empty)
+            Dim t = TextRenderer.MeasureText(Text, Font)
+            Return New Size(t.Width + 20, t.Height + 4)
         End Function
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
@@ -491,11 +515,13 @@ Namespace DevExpress.XtraEditors
         End Sub
     End Class
 
+    ' Sized to its text, as DevExpress's label is by default.
     Public Class LabelControl
         Inherits Label
         Public ReadOnly Property Appearance As New AppearanceObject
 
         Public Sub New()
+            AutoSize = True
             AddHandler Appearance.Changed, Sub() Appearance.ApplyTo(Me)
         End Sub
     End Class
