@@ -10,7 +10,7 @@ Public Class CataloguesTests
     Implements IDisposable
 
     Private ReadOnly db As New ClsDuLieu
-    Private Const Yes As DialogResult = DialogResult.Yes, No As DialogResult = DialogResult.No
+    Private Const Yes As DialogResult = DialogResult.None, No As DialogResult = DialogResult.No
     Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
 
     ' A fresh database and the state frmMain's start leaves behind the licence check.

@@ -202,8 +202,7 @@ Public Class PatientsTests
         AddPatient("01", "Lê Văn A") : AddPatient("02", "Trần Văn B")
         f.cmdXem.PerformClick()
         ClickRow(f.gv1, 0)
-        ' Mono's message box gives its No button the Cancel result; Yes is the unqueued answer.
-        Dialogs.Reset(DialogResult.Cancel)
+        Dialogs.Reset(DialogResult.No)
         f.cmdXoaBN.PerformClick()
         Assert.Equal("2", dl.ExeCuteScalar("select count(*) from tbl_benhnhan"))
         Dialogs.Reset()
