@@ -492,7 +492,7 @@ Public Class frmMain
         End If
     End Sub
     Private Sub XtraTabbedMdiManager1_PageRemoved(ByVal sender As Object, ByVal e As DevExpress.XtraTabbedMdi.MdiTabPageEventArgs) Handles XtraTabbedMdiManager1.PageRemoved
-        If XtraTabbedMdiManager1.Pages.Count <= 1 Then
+        If XtraTabbedMdiManager1.Pages.Count < 1 Then
             barThamSo.Enabled = True : mnThamSo.Enabled = True
         End If
     End Sub

@@ -429,4 +429,23 @@ Public Class CataloguesTests
         Assert.Same(ts_myFont, bs.Font)
         Assert.Equal(Color.FromArgb(255, 10, 120, 200), bs.GridView1.Appearance.FocusedRow.BackColor)
     End Sub
+
+    ' frmMain shown as a window (its start detached, since Start already did its work): a tab for
+    ' each open form, and Tham số waits until the last one closes.
+    <Fact>
+    Public Sub TabsFollowTheOpenFormsAndThamSoWaitsForTheLastToClose()
+        Dim m As frmMain = Start()
+        GetType(Form).GetEvent("Load").RemoveEventHandler(m, [Delegate].CreateDelegate(GetType(EventHandler), m, GetType(frmMain).GetMethod("frmMain_Load", Flags)))
+        m.Show()
+        m.mnBacSi.PerformClick()
+        m.mnMauSieuAm.PerformClick()
+        Assert.Equal(2, m.XtraTabbedMdiManager1.Pages.Count)
+        Assert.False(m.barThamSo.Enabled Or m.mnThamSo.Enabled)
+        wspeldedex.My.MyProject.Forms.frmBacSi.Close()
+        Assert.Equal(1, m.XtraTabbedMdiManager1.Pages.Count)
+        Assert.False(m.barThamSo.Enabled Or m.mnThamSo.Enabled)
+        wspeldedex.My.MyProject.Forms.frmMauSieuAm.Close()
+        Assert.Equal(0, m.XtraTabbedMdiManager1.Pages.Count)
+        Assert.True(m.barThamSo.Enabled And m.mnThamSo.Enabled)
+    End Sub
 End Class
