@@ -63,6 +63,7 @@ Public Class BackupTests
                                             CType(GetType(FileDialog).GetField("fileNameComboBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dlg), ComboBox).Text = file
                                             CType(GetType(FileDialog).GetField("openSaveButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dlg), Button).PerformClick()
                                         End Sub
+        f.OpenFileDialog1.InitialDirectory = Path.GetDirectoryName(file)
         f.txtPath.PerformClick()
     End Sub
 
