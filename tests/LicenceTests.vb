@@ -7,7 +7,6 @@ Public Class LicenceTests
     Private Function OpenFromMainMenu() As frmKichHoat
         NewDatabase(False)
         BehindLicenceCheck()
-        ts_tenphanmem = "Valdetia Sonic"
         ts_unkey = DoiDonVi.GetCPUID()
         ts_dongform = True : ts_bienchon = "frmMain"
         Dim f As New frmKichHoat
