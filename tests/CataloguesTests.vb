@@ -33,18 +33,6 @@ Public Class CataloguesTests
         Return db.ExeCuteScalar(sql)
     End Function
 
-    Private Shared Function Grid(ByVal gc As GridControl) As DataGridView
-        Return gc.Controls.OfType(Of DataGridView)().First()
-    End Function
-
-    ' A click on a row, as the mouse does it: the row gets the focus, then RowClick.
-    Private Shared Sub ClickRow(ByVal gc As GridControl, ByVal row As Integer)
-        Dim g As DataGridView = Grid(gc)
-        Dim col As Integer = g.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.Visible).Index
-        g.CurrentCell = g(col, row)
-        GetType(DataGridView).GetMethod("OnCellMouseClick", Flags).Invoke(g, {New DataGridViewCellMouseEventArgs(col, row, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))})
-    End Sub
-
     ' Types text into a cell's editor and presses Enter.
     Private Shared Sub TypeCell(ByVal gc As GridControl, ByVal row As Integer, ByVal field As String, ByVal text As String)
         Dim g As DataGridView = Grid(gc)
@@ -434,9 +422,8 @@ Public Class CataloguesTests
     ' each open form, and Tham số waits until the last one closes.
     <Fact>
     Public Sub TabsFollowTheOpenFormsAndThamSoWaitsForTheLastToClose()
-        Dim m As frmMain = Start()
-        GetType(Form).GetEvent("Load").RemoveEventHandler(m, [Delegate].CreateDelegate(GetType(EventHandler), m, GetType(frmMain).GetMethod("frmMain_Load", Flags)))
-        m.Show()
+        Start()
+        Dim m As frmMain = ShowMainWindow()
         m.mnBacSi.PerformClick()
         m.mnMauSieuAm.PerformClick()
         Assert.Equal(2, m.XtraTabbedMdiManager1.Pages.Count)

@@ -109,6 +109,30 @@ Public Module Harness
         wspeldedex.ts_songaysdpm = 0
     End Sub
 
+    ' frmMain's default instance shown as the main window without its start (frmMain_Load), for
+    ' tests that begin behind the licence check, where the start has already been done.
+    Public Function ShowMainWindow() As wspeldedex.frmMain
+        Dim m As wspeldedex.frmMain = wspeldedex.My.MyProject.Forms.frmMain
+        GetType(Form).GetEvent("Load").RemoveEventHandler(m, [Delegate].CreateDelegate(GetType(EventHandler), m, GetType(wspeldedex.frmMain).GetMethod("frmMain_Load", BindingFlags.NonPublic Or BindingFlags.Instance)))
+        m.Show()
+        Return m
+    End Function
+
+    ' The DataGridView inside a grid stand-in.
+    Public Function Grid(ByVal gc As Control) As DataGridView
+        Return gc.Controls.OfType(Of DataGridView)().Single()
+    End Function
+
+    ' A click on a grid row, as the mouse does it: the row gets the focus, then the cell click.
+    Public Sub ClickRow(ByVal gc As Control, ByVal row As Integer)
+        Dim g As DataGridView = Grid(gc)
+        Dim col As Integer = g.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.Visible).Index
+        g.Focus()
+        g.CurrentCell = g(col, row)
+        GetType(DataGridView).GetMethod("OnCellMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, {New DataGridViewCellMouseEventArgs(col, row, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))})
+        Dialogs.Pump(100)
+    End Sub
+
     ' Points the program at a new database (made from the base schema) and runs the program's
     ' database update on it, as frmMain_Load does after connecting.
     Public Function NewDatabase(Optional ByVal update As Boolean = True) As String

@@ -25,10 +25,7 @@ Public Class PatientsTests
         ts_myFont = New Font(ts_fontName, ts_fontsize)
         Dialogs.Reset()
         ' The main window as its start-up leaves it (that start-up is another job's), then its menu item.
-        Dim m = DefaultForm(Of frmMain)()
-        GetType(Form).GetEvent("Load").RemoveEventHandler(m, [Delegate].CreateDelegate(GetType(EventHandler), m, GetType(frmMain).GetMethod("frmMain_Load", BindingFlags.NonPublic Or BindingFlags.Instance)))
-        m.Show()
-        m.mnSieuAm.PerformClick() : Pump(300)
+        ShowMainWindow().mnSieuAm.PerformClick() : Pump(300)
         f = DefaultForm(Of frmDangKy)()
     End Sub
 
@@ -55,15 +52,6 @@ Public Class PatientsTests
     Private Function Rows(ByVal gv As DevExpress.XtraGrid.Views.Grid.GridView, ByVal field As String) As String
         Return String.Join(",", Enumerable.Range(0, gv.RowCount).Select(Function(i) Convert.ToString(gv.GetRowCellValue(i, field))))
     End Function
-
-    ' A click on a row of a grid, as the DataGridView inside raises it.
-    Private Sub ClickRow(ByVal gc As DevExpress.XtraGrid.GridControl, ByVal row As Integer)
-        Dim g = gc.Controls.OfType(Of DataGridView)().Single()
-        g.Focus()
-        CType(gc.MainView, DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle = row
-        GetType(DataGridView).GetMethod("OnCellMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, {New DataGridViewCellMouseEventArgs(0, row, 5, 5, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))})
-        Pump(100)
-    End Sub
 
     ' Focus moved from one field to the next, so Leave runs.
     Private Sub Tab(ByVal from As Control, ByVal [to] As Control)

@@ -38,10 +38,7 @@ Public Class SheetsTests
         ts_myFont = New Font(ts_fontName, ts_fontsize, FontStyle.Regular)
         ' frmMain's start (connection, update, licence check, settings) is what the lines above did;
         ' its window is shown without running that again.
-        Dim main = MyProject.Forms.frmMain
-        GetType(Form).GetEvent("Load").RemoveEventHandler(main, [Delegate].CreateDelegate(GetType(EventHandler), main, GetType(frmMain).GetMethod("frmMain_Load", BindingFlags.NonPublic Or BindingFlags.Instance)))
-        main.Show()
-        main.mnSieuAm.PerformClick()
+        ShowMainWindow().mnSieuAm.PerformClick()
         Dk.cmdBnMoi.PerformClick()
         Dk.txtHoTen.Text = "Nguyễn Văn An" : Dk.txtTuoi.Text = "40" : Dk.txtDiachi.Text = "Gò Quao"
         Dk.cmdLuuBN.PerformClick()
@@ -94,8 +91,7 @@ Public Class SheetsTests
 
     ' A saved sheet chosen in the patient's history and opened with Xem kết quả.
     Private Sub Reopen()
-        Dk.GridView2.FocusedRowHandle = 0
-        GetType(DataGridView).GetMethod("OnCellMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Inner(Dk.gv2), {New DataGridViewCellMouseEventArgs(0, 0, 5, 5, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))})
+        ClickRow(Dk.gv2, 0)
         Open(Dk.cmdXemKQ)
     End Sub
 
@@ -111,14 +107,10 @@ Public Class SheetsTests
     End Sub
 
     ' The DataGridView inside a grid.
-    Private Shared Function Inner(ByVal gc As Control) As DataGridView
-        Return gc.Controls.OfType(Of DataGridView)().Single()
-    End Function
-
     ' Text typed into the focused findings cell, then Enter.
     Private Shared Sub TypeInCell(ByVal text As String)
         Sa.GridView1.ShowEditor()
-        Inner(Sa.gv).EditingControl.Text = text
+        Grid(Sa.gv).EditingControl.Text = text
         Press(Keys.Enter)
     End Sub
 
@@ -173,8 +165,8 @@ Public Class SheetsTests
         Press(Keys.Enter)
         Assert.True(Sa.txtChandoan.Focused)
         Press(Keys.Enter)
-        Assert.Equal(New Point(2, 0), Inner(Sa.gv).CurrentCellAddress)
-        Assert.True(Inner(Sa.gv).IsCurrentCellInEditMode)
+        Assert.Equal(New Point(2, 0), Grid(Sa.gv).CurrentCellAddress)
+        Assert.True(Grid(Sa.gv).IsCurrentCellInEditMode)
         TypeInCell("gan to")
         Assert.Equal(1, Sa.GridView1.FocusedRowHandle)
         Assert.Equal("Gan to", Sa.GridView1.GetRowCellValue(0, "Diễn giải"))
