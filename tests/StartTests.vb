@@ -1,3 +1,4 @@
+Imports System.Diagnostics
 Imports System.IO
 Imports System.Reflection
 Imports wspeldedex
@@ -67,17 +68,45 @@ Public Class StartTests
         Leave(main)
     End Sub
 
-    <Fact>
-    Public Sub TheUpdateCheckOffersANewerVersionOnly()
-        Dim db As String = NewDatabase()
+    ' Publishes a newer version on the vendor's host, runs a check that is answered Yes, and
+    ' returns what the updater stand-in reported once the program had started it.
+    Private Function Updater(ByVal check As Action) As String
+        Dim app As String = Application.StartupPath
+        For Each f As String In {"\AutoUpdate.exe", "\temp\Valdetia Sonic.exe", "\temp\Valdetia sonic.exe", "\AutoUpdate.log"}
+            File.Delete(app & f)
+        Next
+        ' As start.sh does: Mono starts app & "\AutoUpdate.exe" as app/AutoUpdate.exe.
+        Process.Start("ln", "-sfn """ & app & "\AutoUpdate.exe"" """ & app & "/AutoUpdate.exe""").WaitForExit()
         Dim published As String = Path.Combine(VendorFolder, "Update", "Valdetia_sonic", "CheckUpdate.txt")
         File.WriteAllText(published, "9.0.0.1")
         Try
-            Leave(Start(db, DialogResult.Yes, DialogResult.No))
-            Assert.Equal("Phần mềm đã có phiên bản mới, bạn muốn cập nhật không?", Dialogs.Messages(1))
+            check()
         Finally
             File.WriteAllText(published, "9.0.0.0")
         End Try
+        For i As Integer = 1 To 100
+            If File.Exists(app & "\AutoUpdate.log") Then Return File.ReadAllText(app & "\AutoUpdate.log")
+            Threading.Thread.Sleep(100)
+        Next
+        Return Nothing
+    End Function
+
+    <Fact>
+    Public Sub YesToANewerVersionAtTheStartHandsItToTheUpdaterAndExits()
+        Dim db As String = NewDatabase()
+        Dim report As String = Updater(Sub()
+                                           Try
+                                               Start(db, DialogResult.Yes, DialogResult.Yes)
+                                           Catch ex As ObjectDisposedException ' Mono: Show goes on after the Load that closed it
+                                           End Try
+                                           Application.DoEvents() ' takes the quit that Application.Exit posted for the main loop
+                                       End Sub)
+        Assert.Equal("Phần mềm đã có phiên bản mới, bạn muốn cập nhật không?", Dialogs.Messages(1))
+        Assert.Contains("New version in place: Valdetia Sonic 9.0.0.1", report)
+        ' Application.Exit closed the main window. Mono keeps it, disposed, among the open forms,
+        ' where the process that it ends would not.
+        Dim closed As Form = Application.OpenForms.OfType(Of frmMain)().Single(Function(f) f.IsDisposed)
+        GetType(FormCollection).GetMethod("Remove", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Application.OpenForms, {closed})
     End Sub
 
     <Fact>
@@ -90,5 +119,20 @@ Public Class StartTests
             Assert.Equal({"Không tìm thấy bản cập nhật mới"}, Dialogs.Messages)
             Assert.Equal("Version: 9.0.0.0", about.LabelVersion.Text)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub YesToANewerVersionInTheAboutBoxHandsItToTheUpdaterAndExits()
+        EnsureServers()
+        BehindLicenceCheck()
+        Dim main As frmMain = ShowMainWindow()
+        Dim report As String = Updater(Sub()
+                                           Dialogs.Reset(DialogResult.Yes)
+                                           Dialogs.FormActions(GetType(frmGioiThieu)) = Sub(f) f.BeginInvoke(New MethodInvoker(AddressOf CType(f, frmGioiThieu).cmdChekUpdate.PerformClick))
+                                           main.SkinToolStripMenuItem.PerformClick()
+                                       End Sub)
+        Assert.Equal("Phiên bản mới đã tìm thấy, bạn muốn cập nhật không?", Dialogs.Messages(0))
+        Assert.Contains("New version in place: Valdetia sonic 9.0.0.1", report)
+        Assert.True(main.IsDisposed)
     End Sub
 End Class

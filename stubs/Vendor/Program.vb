@@ -6,7 +6,10 @@
 '   .../WebService.asmx   GET: 200 (ClsDuLieu.IsConnectionAvailable); POST: the licence
 '                         service, SOAP 1.1 (Soap.vb)
 '   /Update/...           static files from <folder>/Update/... (names matched without regard
-'                         to case, as IIS does); anything else 404.
+'                         to case, as IIS does); where there is no such file, .../AutoUpdate.exe is
+'                         the updater stand-in (AutoUpdate/) and /Update/<product>/<version>/<name>
+'                         is a placeholder for the new version that <product>/CheckUpdate.txt
+'                         publishes in its first line; anything else 404.
 Module Program
     Friend Root As String
     Private ReadOnly OutLock As New Object
@@ -118,9 +121,17 @@ Module Program
         End If
         If (method = "GET" OrElse method = "HEAD") AndAlso urlPath.StartsWith("/Update/", StringComparison.OrdinalIgnoreCase) Then
             Dim file = FindFile(urlPath)
+            If file Is Nothing AndAlso urlPath.EndsWith("/AutoUpdate.exe", StringComparison.OrdinalIgnoreCase) Then
+                file = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "AutoUpdate.exe")
+            End If
             If file IsNot Nothing Then
                 Dim type = If(file.EndsWith(".txt", StringComparison.OrdinalIgnoreCase), "text/plain", "application/octet-stream")
                 Return New Reply(200, "OK", type, IO.File.ReadAllBytes(file))
+            End If
+            Dim segs = urlPath.Split(New Char() {"/"c}, StringSplitOptions.RemoveEmptyEntries)
+            Dim published = If(segs.Length = 4, FindFile("/Update/" & segs(1) & "/CheckUpdate.txt"), Nothing)
+            If published IsNot Nothing AndAlso IO.File.ReadAllLines(published).FirstOrDefault() = segs(2) Then
+                Return New Reply(200, "OK", "application/octet-stream", Path.GetFileNameWithoutExtension(segs(3)) & " " & segs(2))
             End If
         End If
         Return New Reply(404, "Not Found", "text/html", "<html><body>404 Not Found</body></html>")
