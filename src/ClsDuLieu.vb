@@ -92,9 +92,12 @@ Public Class ClsDuLieu
         Dim cn As SqlConnection = GetConnect()
         cn.Open()
         Dim cm As New SqlCommand(sql, cn)
-        cm.ExecuteNonQuery()
-        cm.Dispose()
-        cn.Dispose()
+        Try
+            cm.ExecuteNonQuery()
+        Finally
+            cm.Dispose()
+            cn.Dispose()
+        End Try
     End Sub
 
     'Function thực hiện một câu lệnh trả về một giá trị

@@ -103,10 +103,13 @@ Module ModuleBien
                     If Not sSo.Equals("") Then
                         sTmp = sTmp & sDonVi(i)
                         sReturn = sTmp & sReturn
+                    ElseIf i = 3 And Val(sSoTien) > 0 Then
+                        sReturn = sDonVi(i) & sReturn
                     End If
                     i = i + 1
                 End If
             Loop
+            If sReturn.Equals("") Then sReturn = "không "
             sTmp = UCase(Left(sReturn, 1))
             Return sTmp & Right(sReturn, Len(sReturn) - 1) & "đồng."
         End Function

@@ -38,10 +38,13 @@ Public Class frmMain
             frmFlash.Show()
             Application.DoEvents()
 
-            Dim cnCSDL = New SqlClient.SqlConnection("Server=" & servername & ";Database='';User Id=" & taikhoankn & ";Password=" & matkhaukn)
-            cnCSDL.Open()
-            Dim cm = New SqlClient.SqlCommand(que, cnCSDL)
-            cm.ExecuteNonQuery()
+            Using cnCSDL = New SqlClient.SqlConnection("Server=" & servername & ";Database='';User Id=" & taikhoankn & ";Password=" & matkhaukn)
+                cnCSDL.Open()
+                Dim cm = New SqlClient.SqlCommand(que, cnCSDL)
+                ' A backup may take longer than the default 30 seconds; it runs without a timeout.
+                cm.CommandTimeout = 0
+                cm.ExecuteNonQuery()
+            End Using
 
             frmFlash.Close()
             Application.DoEvents()

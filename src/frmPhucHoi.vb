@@ -57,7 +57,7 @@ Public Class frmPhucHoi
                 ' strfilename is used instead of txtPath.Text. Both are set together when a file
                 ' is picked, and txtPath cannot be typed into, so a non-empty path means
                 ' strfilename is set. Single quotes are doubled for the T-SQL string literal.
-                query("restore database " & QuoteName(txtDatabase.Text) & " from disk='" & Replace(strfilename, "'", "''") & "'")
+                query("restore database " & QuoteName(txtDatabase.Text) & " from disk='" & Replace(strfilename, "'", "''") & "' with replace")
             End If
         End Sub
 
@@ -80,16 +80,21 @@ Public Class frmPhucHoi
             Application.DoEvents()
             Try
                 ' No target database is named in the connection, so this session does not hold the
-                ' database it drops and restores.
+                ' database it restores.
                 ss = "Server=" & txtMaychu.Text & ";Database='';User Id=" & taikhoankn & ";Password=" & matkhaukn
                 co = New SqlConnection(ss)
                 co.Open()
-                ' The existing database is dropped before the restore runs, so a failed restore
-                ' leaves no database of that name. SINGLE_USER WITH ROLLBACK IMMEDIATE disconnects
-                ' other sessions and rolls back their work so the DROP is not blocked.
-                cm = New SqlCommand("IF EXISTS (SELECT name FROM sys.databases WHERE name = N'" & Replace(txtDatabase.Text, "'", "''") & "') BEGIN ALTER DATABASE " & QuoteName(txtDatabase.Text) & " SET SINGLE_USER WITH ROLLBACK IMMEDIATE ALTER DATABASE " & QuoteName(txtDatabase.Text) & " SET MULTI_USER DROP DATABASE " & QuoteName(txtDatabase.Text) & " END", co)
+                ' The existing database is kept until the restore replaces it (WITH REPLACE), so a
+                ' failed restore leaves it as it was. SINGLE_USER WITH ROLLBACK IMMEDIATE disconnects
+                ' other sessions and rolls back their work so the RESTORE is not blocked; MULTI_USER
+                ' lets them back in once it is done.
+                cm = New SqlCommand("IF EXISTS (SELECT name FROM sys.databases WHERE name = N'" & Replace(txtDatabase.Text, "'", "''") & "') BEGIN ALTER DATABASE " & QuoteName(txtDatabase.Text) & " SET SINGLE_USER WITH ROLLBACK IMMEDIATE END", co)
                 cm.ExecuteNonQuery()
                 cm = New SqlCommand(que, co)
+                ' A restore may take longer than the default 30 seconds; it runs without a timeout.
+                cm.CommandTimeout = 0
+                cm.ExecuteNonQuery()
+                cm = New SqlCommand("ALTER DATABASE " & QuoteName(txtDatabase.Text) & " SET MULTI_USER", co)
                 cm.ExecuteNonQuery()
                 frmFlash.Close()
                 Application.DoEvents()
@@ -101,15 +106,15 @@ Public Class frmPhucHoi
                 If co IsNot Nothing AndAlso co.State = ConnectionState.Open Then
                     Try
                         ' Tries to return the database to MULTI_USER in case the failure left it
-                        ' single-user. Errors here are ignored, for example when the database was
-                        ' already dropped.
+                        ' single-user. Errors here are ignored, for example when no database of that
+                        ' name exists.
                         cm = New SqlCommand("ALTER DATABASE " & QuoteName(txtDatabase.Text) & " SET MULTI_USER;", co)
                         cm.ExecuteNonQuery()
                     Catch
                     End Try
                 End If
             End Try
-
+            If co IsNot Nothing Then co.Dispose()
         End Sub
 
 End Class

@@ -116,6 +116,7 @@ Public Class BackupTests
         Dim db As String = databasename
         cls.ExeCuteNonquery("insert into tbl_BacSi values('01',N'Trước sao lưu')")
         Assert.True(LeaveMain(DialogResult.Yes))
+        cls.ExeCuteNonquery("insert into tbl_BacSi values('02',N'Sau sao lưu')")
         Dim notBackup As String = Path.Combine(folder, "khong.bak")
         File.WriteAllText(notBackup, "không phải bản sao lưu")
         Dialogs.Reset()
@@ -124,13 +125,15 @@ Public Class BackupTests
                       f.txtMaychu.Text = SqlServerName : f.txtDatabase.Text = "" : f.cmdPhuchoi.PerformClick()
                       f.txtDatabase.Text = db : f.cmdPhuchoi.PerformClick()
                       PickBackup(f, notBackup) : f.cmdPhuchoi.PerformClick()
+                      Assert.Equal("2", cls.ExeCuteScalar("select count(*) from tbl_BacSi"))
                       PickBackup(f, Backups(folder)(0)) : f.cmdPhuchoi.PerformClick()
                   End Sub)
         Assert.Equal({"Chưa chọn tên máy chủ kết nối", "Chưa chọn cơ sở dữ liệu (Database) cần phục hồi", "Chưa chọn đường dẫn phục hồi"}, Dialogs.Messages.Take(3))
         Assert.StartsWith("Đã xãy ra lỗi dữ liệu trong quá trình phục hồi: The media family on device '" & notBackup & "' is incorrectly formed.", Dialogs.Messages(3))
-        ' The program drops the database before it restores, so after a file that is no backup the
-        ' database is back once a backup is restored.
+        ' A file that is no backup leaves the database as it was; the backup restored after it
+        ' brings back the rows it holds.
         Assert.Equal("Phục hồi thành công", Dialogs.Messages(4))
         Assert.Equal("Trước sao lưu", cls.ExeCuteScalar("select tenbs from tbl_BacSi"))
+        Assert.Equal("1", cls.ExeCuteScalar("select count(*) from tbl_BacSi"))
     End Sub
 End Class

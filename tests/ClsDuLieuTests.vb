@@ -74,4 +74,10 @@ Public Class ClsDuLieuTests
         cls.LoadConfig()
         Assert.Equal("Tahoma", ts_fontName)
     End Sub
+
+    <Fact>
+    Public Sub TienBangChuReadsAZeroAmount()
+        Assert.Equal("Không đồng.", DoiDonVi.TienBangChu("0"))
+        Assert.Equal("Không đồng.", DoiDonVi.TienBangChu("000"))
+    End Sub
 End Class
