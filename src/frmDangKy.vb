@@ -311,7 +311,7 @@ Public Class frmDangKy
         GridView2.Columns(2).OptionsFilter.AutoFilterCondition = DevExpress.XtraGrid.Columns.AutoFilterCondition.Contains
         GridView2.Columns(3).OptionsFilter.AutoFilterCondition = DevExpress.XtraGrid.Columns.AutoFilterCondition.Contains
         GridView2.Columns(4).OptionsFilter.AutoFilterCondition = DevExpress.XtraGrid.Columns.AutoFilterCondition.Contains
-        GridView2.Columns(0).DisplayFormat.FormatString = "hh:mm:ss dd/MM/yyyy"
+        GridView2.Columns(0).DisplayFormat.FormatString = "HH:mm:ss dd/MM/yyyy"
         GridView2.Columns(0).DisplayFormat.FormatType = DevExpress.Utils.FormatType.Custom
         ' Every reload clears the chosen scan and disables Xem kết quả, so a scan from the
         ' previous patient cannot be opened.
@@ -560,14 +560,15 @@ Public Class frmDangKy
                         ' The database row is deleted before the image files. If a file delete
                         ' throws, the patient is already gone.
                         dl.ExeCuteNonquery(sq)
-                        ' Image names come from the rows of GridView2, so this relies on that grid
-                        ' holding the scans of the patient in txtMaBN. Each scan has up to four
-                        ' files, <Số phiếu>_01.jpg to _04.jpg, under ts_pathhinh.
-                        For c As Integer = 0 To GridView2.RowCount - 1
-                            System.IO.File.Delete(ts_pathhinh & "\" & GridView2.GetRowCellValue(c, "Số phiếu").ToString & "_01.jpg")
-                            System.IO.File.Delete(ts_pathhinh & "\" & GridView2.GetRowCellValue(c, "Số phiếu").ToString & "_02.jpg")
-                            System.IO.File.Delete(ts_pathhinh & "\" & GridView2.GetRowCellValue(c, "Số phiếu").ToString & "_03.jpg")
-                            System.IO.File.Delete(ts_pathhinh & "\" & GridView2.GetRowCellValue(c, "Số phiếu").ToString & "_04.jpg")
+                        ' Image names come from all the rows bound to GridView2, including those its
+                        ' filter row hides, so this relies on that grid holding the scans of the
+                        ' patient in txtMaBN. Each scan has up to four files, <Số phiếu>_01.jpg to
+                        ' _04.jpg, under ts_pathhinh.
+                        For Each r As DataRow In CType(gv2.DataSource, DataView).Table.Rows
+                            System.IO.File.Delete(ts_pathhinh & "\" & r("Số phiếu").ToString & "_01.jpg")
+                            System.IO.File.Delete(ts_pathhinh & "\" & r("Số phiếu").ToString & "_02.jpg")
+                            System.IO.File.Delete(ts_pathhinh & "\" & r("Số phiếu").ToString & "_03.jpg")
+                            System.IO.File.Delete(ts_pathhinh & "\" & r("Số phiếu").ToString & "_04.jpg")
                         Next
                         XoaTextBN()
                         LoadBN()

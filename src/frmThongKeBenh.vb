@@ -183,9 +183,10 @@ Public Class frmThongKeBenh
                     dDenNgay.Focus()
                     Exit Sub
                 End If
-                ' Bounds are written month-first, e.g. day 5 of month 3 becomes '03/05/yyyy'.
-                dk = " where [Ngày khám] BETWEEN '" + Format(dTuNgay.EditValue, "MM/dd/yyyy") + "' and '" + Format(dDenNgay.EditValue, "MM/dd/yyyy") + "'"
-                dkloc = "[Ngày khám] BETWEEN ('" & Format(dTuNgay.EditValue, "MM/dd/yyyy") & "' , '" & Format(dDenNgay.EditValue, "MM/dd/yyyy") & "')"
+                ' [Ngày khám] is mm/dd/yyyy text, so both filters compare it as yyyyMMdd text, e.g.
+                ' day 5 of month 3 of 2026 becomes '20260305', which orders like the dates do.
+                dk = " where CONVERT(varchar, CONVERT(datetime, [Ngày khám], 101), 112) BETWEEN '" + Format(dTuNgay.EditValue, "yyyyMMdd") + "' and '" + Format(dDenNgay.EditValue, "yyyyMMdd") + "'"
+                dkloc = "Concat(Substring([Ngày khám], 6, 4), Substring([Ngày khám], 0, 2), Substring([Ngày khám], 3, 2)) BETWEEN ('" & Format(dTuNgay.EditValue, "yyyyMMdd") & "' , '" & Format(dDenNgay.EditValue, "yyyyMMdd") & "')"
                 ngay = "Từ ngày " & Format(dTuNgay.EditValue, "MM/dd/yyyy") & " đến " & Format(dDenNgay.EditValue, "MM/dd/yyyy")
             Case "Cả năm"
                 If dNam.Text = "" Then
@@ -230,7 +231,7 @@ Public Class frmThongKeBenh
         GridView1.Columns(5).OptionsFilter.AutoFilterCondition = DevExpress.XtraGrid.Columns.AutoFilterCondition.Contains
         GridView1.Columns(6).OptionsFilter.AutoFilterCondition = DevExpress.XtraGrid.Columns.AutoFilterCondition.Contains
         GridView1.Columns(7).OptionsFilter.AutoFilterCondition = DevExpress.XtraGrid.Columns.AutoFilterCondition.Contains
-        ' The grid shows this column day-first even though the query literals are month-first.
+        ' A day-first display format for this column.
         GridView1.Columns(6).DisplayFormat.FormatString = "dd/MM/yyyy"
         GridView1.Columns(6).DisplayFormat.FormatType = DevExpress.Utils.FormatType.Custom
     End Sub

@@ -117,7 +117,7 @@ Partial Class xtraBaoCaoBenh
         Me.XrTableCell1.StylePriority.UseTextAlignment = False
         XrSummary1.FormatString = "{0:n0}"
         XrSummary1.Func = DevExpress.XtraReports.UI.SummaryFunc.RecordNumber
-        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell1.Summary = XrSummary1
         Me.XrTableCell1.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleCenter
         Me.XrTableCell1.Weight = 0.3750000701805952R

@@ -218,10 +218,10 @@ Public Class PrintingTests
             f.cmdIn.PerformClick()
             Dim rpt = CType(Preview(), xtraBaoCaoBenh)
             Assert.Contains("Từ ngày 03/05/2026 đến 04/30/2026", rpt.Pages(0).Texts)
-            ' The rows of the grid over two pages: the header on each, numbers start again on each.
+            ' The rows of the grid over two pages: the header on each, numbers run on over both.
             Assert.Equal(2, rpt.Pages.Count)
             Assert.Equal(GridNames(f), rpt.Pages.SelectMany(Function(p) p.Rows).Select(Function(r) r(1)))
-            Assert.Equal("1", rpt.Pages(1).Rows(0)(0))
+            Assert.Equal(Enumerable.Range(1, 16).Select(Function(i) i.ToString()), rpt.Pages.SelectMany(Function(p) p.Rows).Select(Function(r) r(0)))
             Assert.Contains("Số TT", rpt.Pages(1).Texts)
             Assert.Contains("Lập bảng", rpt.Pages(1).Texts)
             Assert.DoesNotContain("Lập bảng", rpt.Pages(0).Texts)
@@ -230,6 +230,21 @@ Public Class PrintingTests
             f.dNam.EditValue = #6/1/2026#
             f.cmdXem.PerformClick()
             Assert.Equal(21, f.GridView1.RowCount)
+            f.Close()
+        End Using
+        ClosePreviews()
+    End Sub
+
+    <Fact>
+    Public Sub StatisticsOfAPeriodOverAYearEndKeepItsDays()
+        Using f = Statistics(#12/19/2025#, #12/20/2025#, #1/10/2026#, #1/11/2026#, #12/25/2024#, #1/5/2027#)
+            f.cobHinhThuc.SelectedIndex = 1
+            f.dTuNgay.EditValue = #12/20/2025# : f.dDenNgay.EditValue = #1/10/2026#
+            f.cmdXem.PerformClick()
+            Assert.Equal({"Bệnh nhân 2", "Bệnh nhân 3"}, GridNames(f))
+            f.cmdIn.PerformClick()
+            Assert.Empty(Dialogs.Messages)
+            Assert.Equal(GridNames(f), CType(Preview(), xtraBaoCaoBenh).Pages.Single().Rows.Select(Function(r) r(1)))
             f.Close()
         End Using
         ClosePreviews()

@@ -1,6 +1,7 @@
 ' Stand-in for the DevExpress criteria language as used by XtraReport.FilterString: comparisons
 ' (= == <> != < <= > >=), And/Or/Not, Between(a, b), [bracketed] or plain column names, numbers,
-' 'quoted' strings and parentheses. A comparison with a null value is false.
+' 'quoted' strings, parentheses and the functions Substring(s, start, length) and Concat(s1, ...).
+' A comparison with a null value is false.
 Imports System.Globalization
 Imports System.Linq
 
@@ -147,6 +148,7 @@ Namespace DevExpress.XtraReports.UI
             Select Case t(0)
                 Case "N"c
                     Dim name = t.Substring(1)
+                    If Peek("O(") Then Return ParseCall(name)
                     Return Function(r)
                                If Not r.Table.Columns.Contains(name) Then Throw New ArgumentException("Filter names an unknown column: " & name)
                                Return r(name)
@@ -164,6 +166,28 @@ Namespace DevExpress.XtraReports.UI
                 Return e
             End If
             Throw New FormatException("Unexpected '" & t.Substring(1) & "' in filter")
+        End Function
+
+        ''' <summary>A function call after its "(": Substring(s, start, length) with a zero-based
+        ''' start (null when s is null), Concat(s1, ..., sN) (a null argument adds nothing).</summary>
+        Private Function ParseCall(name As String) As Func(Of DataRow, Object)
+            Dim args As New List(Of Func(Of DataRow, Object))
+            Do
+                args.Add(ParseOr())
+            Loop While Peek("O,")
+            Expect("O)")
+            Select Case name.ToLowerInvariant()
+                Case "substring"
+                    If args.Count <> 3 Then Throw New FormatException("Substring takes 3 arguments in filter")
+                    Return Function(r)
+                               Dim v = args(0)(r)
+                               If v Is Nothing OrElse TypeOf v Is DBNull Then Return Nothing
+                               Return Convert.ToString(v, CultureInfo.InvariantCulture).Substring(Convert.ToInt32(args(1)(r)), Convert.ToInt32(args(2)(r)))
+                           End Function
+                Case "concat"
+                    Return Function(r) String.Concat(args.Select(Function(a) Convert.ToString(a(r), CultureInfo.InvariantCulture)))
+            End Select
+            Throw New FormatException("Unknown function '" & name & "' in filter")
         End Function
 
         Private Shared Function Truth(v As Object) As Boolean
