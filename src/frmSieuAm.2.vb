@@ -180,8 +180,8 @@ Partial Public Class frmSieuAm
     End Sub
 
     Private Sub frmSieuAm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' The camera is stopped only when the preview box holds an image.
-        If Not pHinh.Image Is Nothing Then camera.Stop()
+        ' The camera is stopped whenever a device was found, even before its first frame shows.
+        If Not camera Is Nothing Then camera.Stop()
     End Sub
 
     Private Sub frmSieuAm_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown

@@ -195,16 +195,28 @@ Partial Public Class frmSieuAm
     End Sub
 
     ''' <summary>
-    ''' The capture device raises this for every frame on its own thread. bmp therefore always holds
-    ''' the latest frame, replaced up to the rate requested in LoadDevice.
+    ''' The capture device raises this for every frame on its own thread, so bmp and pHinh are set
+    ''' on the UI thread. bmp therefore always holds the latest frame, replaced up to the rate
+    ''' requested in LoadDevice.
     ''' </summary>
     Private Sub captured(ByVal sender As Object, ByVal EventArgs As NewFrameEventArgs)
 
+        ' A frame that comes once the form's window is gone has nowhere to go and is dropped.
+        If Not IsHandleCreated Then Exit Sub
         ' AForge disposes Frame once this handler returns, so the stored still and the preview
         ' each take their own clone. Sharing one Bitmap would leave them both pointing at the same
         ' image, which the preview could be painting while bmp is read.
-        bmp = CType(EventArgs.Frame.Clone(), Bitmap)
-        pHinh.Image = CType(EventArgs.Frame.Clone(), Bitmap)
+        Dim anh As Bitmap = CType(EventArgs.Frame.Clone(), Bitmap)
+        Dim xem As Bitmap = CType(EventArgs.Frame.Clone(), Bitmap)
+        ' BeginInvoke does not wait, so camera.Stop on the UI thread cannot deadlock with a frame.
+        ' The frames replaced are disposed, except a preview that cmdChup put into a slot.
+        Me.BeginInvoke(New Action(Sub()
+                                      Dim cu As Image = pHinh.Image
+                                      If bmp IsNot Nothing Then bmp.Dispose()
+                                      bmp = anh
+                                      pHinh.Image = xem
+                                      If cu IsNot Nothing AndAlso cu IsNot pHinh1.Image AndAlso cu IsNot pHinh2.Image AndAlso cu IsNot pHinh3.Image AndAlso cu IsNot pHinh4.Image Then cu.Dispose()
+                                  End Sub))
 
     End Sub
 
@@ -290,7 +302,7 @@ Partial Public Class frmSieuAm
         MoText(False)
         XoaText()
         If moi Then
-            txtSoPhieu.Text = ""
+            txtSoPhieu.Text = spcu
             txtNgayTH.Text = ""
 
             If txtSoPhieu.Text <> "" Then

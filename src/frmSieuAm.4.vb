@@ -338,11 +338,11 @@ Partial Public Class frmSieuAm
 
 
     Private Sub cmdXoa_Enter(sender As Object, e As System.EventArgs) Handles cmdXoa.Enter, cmdInMauNgang.Enter, cmdInMauDung.Enter
-        cmdXoa.BackColor = Color.FromArgb(ts_mauA, ts_mauR, ts_mauG, ts_mauB)
+        CType(sender, Button).BackColor = Color.FromArgb(ts_mauA, ts_mauR, ts_mauG, ts_mauB)
     End Sub
 
     Private Sub cmdXoa_Leave(sender As Object, e As System.EventArgs) Handles cmdXoa.Leave, cmdInMauNgang.Leave, cmdInMauDung.Leave
-        cmdXoa.BackColor = Nothing
+        CType(sender, Button).BackColor = Nothing
     End Sub
 
     Private Sub txtTaiKham_Enter(sender As Object, e As System.EventArgs) Handles txtTaiKham.Enter

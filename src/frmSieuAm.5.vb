@@ -82,7 +82,7 @@ Partial Public Class frmSieuAm
                 If ts_fontNamerp <> "" Then
                     lblMoTa.Font = New Font(ts_fontNamerp, ts_fontsizerp, FontStyle.Bold)
                 Else
-                    lblMoTa.Font = New Font("Tamaho", 10, FontStyle.Bold)
+                    lblMoTa.Font = New Font("Tahoma", 10, FontStyle.Bold)
                 End If
                 If socot > 1 Then
                     lblMoTa.LocationFloat = New DevExpress.Utils.PointFloat(Xtmp, dongA + lanmota)
@@ -104,13 +104,13 @@ Partial Public Class frmSieuAm
                 If ts_fontNamerp <> "" Then
                     lblKetQua.Font = New Font(ts_fontNamerp, ts_fontsizerp, FontStyle.Bold)
                 Else
-                    lblKetQua.Font = New Font("Tamaho", 10, FontStyle.Regular)
+                    lblKetQua.Font = New Font("Tahoma", 10, FontStyle.Regular)
                 End If
                 ' The result label's place is decided by looking ahead at the next row's "Số cột".
-                ' When the next row also wants more than one column, this result stays on the
-                ' current line and only Xtmp moves right. lanmota is not increased, so the next
-                ' description continues on the same line.
-                If GridView1.GetRowCellValue(i + 1, "Số cột") > 1 Then
+                ' When this row and the next row both want more than one column, this result stays
+                ' on the current line and only Xtmp moves right. lanmota is not increased, so the
+                ' next description continues on the same line.
+                If socot > 1 AndAlso GridView1.GetRowCellValue(i + 1, "Số cột") > 1 Then
                     lblKetQua.LocationFloat = New DevExpress.Utils.PointFloat(lblMoTa.LeftF + lblMoTa.WidthF, dongA + lanmota)
                     lblKetQua.SizeF = New SizeF(((rpt.PageWidth - rpt.Margins.Left - rpt.Margins.Right) / 2 - 200) / 3, 30)
                     Xtmp = lblKetQua.LeftF + lblKetQua.WidthF
@@ -204,7 +204,7 @@ Partial Public Class frmSieuAm
                 .pic2.Visible = True
                 ' Two images are stacked with a 10 gap. The pair is centred vertically in the
                 ' printable height less 250, and the second image sits at Y + ts_heightimg + 10.
-                Dim vitrinewY As Integer = ((.PageHeight - .Margins.Top - .Margins.Bottom - 250 - ts_heightimg * 2 + 10) / 2)
+                Dim vitrinewY As Integer = ((.PageHeight - .Margins.Top - .Margins.Bottom - 250 - ts_heightimg * 2 - 10) / 2)
                 Dim vitrinewX As Integer = ((.PageWidth - .Margins.Left - .Margins.Right) / 2 - ts_withimg) / 2
                 .pic1.WidthF = ts_withimg
                 .pic1.HeightF = ts_heightimg
@@ -298,7 +298,7 @@ Partial Public Class frmSieuAm
             .lblNgayin.Borders = BorderSide.All
             .pn2.Controls.Add(.lblNgayin)
             .lblBS.Text = StrConv(ts_nhanin, vbUpperCase)
-            .lblHoTenBS.ForeColor = Color.FromArgb(ts_colorbsA, ts_colorbsR, ts_colorbsG, ts_colorbsB)
+            .lblBS.ForeColor = Color.FromArgb(ts_colorbsA, ts_colorbsR, ts_colorbsG, ts_colorbsB)
             .lblBS.LocationFloat = New DevExpress.Utils.PointFloat(.pn2.WidthF / 2 - 150, .lblNgayin.BottomF)
             .lblBS.SizeF = New SizeF(.pn2.WidthF / 2 + 150, 30)
             .lblBS.Borders = BorderSide.None

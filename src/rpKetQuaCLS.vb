@@ -71,9 +71,9 @@ Public Class rpKetQuaCLS
         lblVersion.Text = "Phần mềm " + ts_tenphanmem + " version: " + String.Format("{0}.{1:0}", My.Application.Info.Version.Major, My.Application.Info.Version.Minor)
         ' An empty path leaves the logo embedded in the report resources.
         If ts_pathlogo <> "" Then
-            ' FromFile throws if the file is missing or not an image, and keeps the file open
-            ' while the image is in use.
-            plogo.Image = Image.FromFile(ts_pathlogo)
+            ' FromFile throws if the file is missing or not an image; it reads the file into a
+            ' copy and closes it, so the file is not kept open while the image is in use.
+            plogo.Image = AForge.Imaging.Image.FromFile(ts_pathlogo)
         End If
     End Sub
 End Class

@@ -63,9 +63,9 @@ Partial Public Class rpKetQuaSieuAm
 
 
         ' An empty path keeps the designer logo. Image.FromFile throws if the file is missing or
-        ' is not a readable image.
+        ' is not a readable image; it reads the file into a copy and does not keep it open.
         If ts_pathlogo <> "" Then
-            plogo.Image = Image.FromFile(ts_pathlogo)
+            plogo.Image = AForge.Imaging.Image.FromFile(ts_pathlogo)
         End If
 
     End Sub

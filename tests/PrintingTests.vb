@@ -122,6 +122,23 @@ Public Class PrintingTests
     End Sub
 
     <Fact>
+    Public Sub LandscapePrintStartsTheLineAfterASingleColumnFindingBelowIt()
+        SavedSheet("0,1,0,0")
+        ' Số cột 1, 2, 1: the first kidney line alone on its line, the second below it.
+        cls.ExeCuteNonquery("update tbl_chitietphieusieuam set sc=1 where mamota='00'")
+        Using f = PrintSheet(Function(x) x.cmdInMauNgang)
+            Dim rpt = CType(Preview(), rpKetQuaSieuAm)
+            Dim lbl = Function(n As String) rpt.Detail.Controls.Single(Function(c) c.Name = n)
+            Assert.Equal((1169 - 28 - 26) / 2 - 200, lbl("lbldiengiai1").WidthF, 2)
+            Assert.True(lbl("lblmota2").TopF > lbl("lblmota1").TopF)
+            Assert.Equal(5, lbl("lblmota2").LeftF, 2)
+            Assert.True(lbl("lblmota3").TopF > lbl("lblmota2").TopF)
+            f.Close()
+        End Using
+        ClosePreviews()
+    End Sub
+
+    <Fact>
     Public Sub PortraitPrintListsTheFindingsFromTheDatabase()
         SavedSheet("1,0,1,0", "ansophieurp", "1")
         cls.ExeCuteNonquery("update tbl_thamso set giatri=N'2' where mats='sohinhkq'")

@@ -222,6 +222,20 @@ Public Class SheetsTests
     End Sub
 
     <Fact>
+    Public Sub EachNewFrameReleasesTheFramesItReplacesButNotATakenPicture()
+        Prepare()
+        Open(Dk.cmdSieuAm)
+        Sa.cmdChup.PerformClick()
+        Dim bmp = GetType(frmSieuAm).GetField("bmp", BindingFlags.NonPublic Or BindingFlags.Instance)
+        NextFrame()
+        Dim shown = Sa.pHinh.Image, still = CType(bmp.GetValue(Sa), Bitmap)
+        NextFrame()
+        Assert.Throws(Of ArgumentException)(Function() shown.Width)
+        Assert.Throws(Of ArgumentException)(Function() still.Width)
+        Assert.Equal(640, Sa.pHinh1.Image.Width)
+    End Sub
+
+    <Fact>
     Public Sub LuuRefusesAMissingEntryOrImageFolder()
         Prepare(False)
         Open(Dk.cmdSieuAm)
