@@ -227,10 +227,11 @@ Public Class frmCauHinh
         sql = "update tbl_config set gt=N'" & ts_colorbsB & "' where macf='colorbsB'"
         clstc21hs.ExeCuteNonquery(sql)
 
-        ' The font boxes are read-only and filled only by the font dialog. Val takes the leading
-        ' number, so "12.5" gives 12.5.
+        ' The font boxes are read-only and filled only by the font dialog, which writes the size
+        ' in the machine's culture. CDbl reads it in that culture too, so "12,75" under a comma
+        ' culture gives 12.75 as "12.75" does elsewhere; the whole-number size rounds it to 13.
         ts_fontName = txtFontName.Text
-        ts_fontsize = Val(txtFontSize.Text)
+        ts_fontsize = CDbl(txtFontSize.Text)
         ' Doubling single quotes keeps a font name containing an apostrophe inside the SQL string
         ' literal.
         sql = "update tbl_config set gt=N'" & Replace(ts_fontName, "'", "''") & "' where macf='fontname'"
@@ -270,7 +271,7 @@ Public Class frmCauHinh
         clstc21hs.ExeCuteNonquery(sql)
 
         ts_fontNamerp = txtFontNamerp.Text
-        ts_fontsizerp = Val(txtFontSizerp.Text)
+        ts_fontsizerp = CDbl(txtFontSizerp.Text)
         sql = "update tbl_config set gt=N'" & Replace(ts_fontNamerp, "'", "''") & "' where macf='fontNamerp'"
         clstc21hs.ExeCuteNonquery(sql)
         sql = "update tbl_config set gt=N'" & ts_fontsizerp & "' where macf='fontsizerp'"

@@ -301,11 +301,14 @@ Public Class frmChiTietMauSieuAm
             End If
             data.Close()
             ' The values list has no column names, so it must match the table's column order:
-            ' mamota, tenmota, diengiai, mamau, stt, sc. The new line gets stt one past the rows
-            ' shown, so five rows give 6 and it sorts after lines numbered 1 to 5.
-            sql = "insert into tbl_chitietmausieuam values('" & Replace(txtMaSo.Text, "'", "''") & "',N'" & Replace(txtMota.Text, "'", "''") & "',N'" & Replace(txtDienGiai.Text, "'", "''") & "',N'" & Replace(txtMaSoMau.Text, "'", "''") & "'," & (GridView2.RowCount + 1) & "," & Val(txtSoCot.EditValue) & ")"
+            ' mamota, tenmota, diengiai, mamau, stt, sc. The new line gets stt one past the highest
+            ' stt of the table (MaxStt), so it sorts after every line of its template, whatever
+            ' gaps a delete left or a filter hides.
+            sql = "insert into tbl_chitietmausieuam values('" & Replace(txtMaSo.Text, "'", "''") & "',N'" & Replace(txtMota.Text, "'", "''") & "',N'" & Replace(txtDienGiai.Text, "'", "''") & "',N'" & Replace(txtMaSoMau.Text, "'", "''") & "'," & xl.MaxStt("tbl_chitietmausieuam") & "," & Val(txtSoCot.EditValue) & ")"
             xl.ExeCuteNonquery(sql)
             LoadMoTaSieuAm(txtMaSoMau.Text)
+            ' The new line is the last row, and the one Bỏ qua goes back to after an edit of it.
+            indext = GridView2.RowCount - 1
             MsgBox("Lưu thành công")
             MoText(False)
             MoButton(True, False, False, True, True)

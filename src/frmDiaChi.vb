@@ -51,10 +51,11 @@ Public Class frmDiaChi
         For dong As Integer = 0 To GridView1.RowCount - 2
             For dong1 As Integer = 0 To GridView1.RowCount - 2
                 ' Cells are looked up by the aliases in the select of LoadDiaChi, so renaming an
-                ' alias there breaks this check and the insert. The first duplicate pair found is
-                ' reported and stops the check; with no duplicates the function ends without a
-                ' Return and gives False.
-                If dong <> dong1 And GridView1.GetRowCellValue(dong, "Tên viết tắt") = GridView1.GetRowCellValue(dong1, "Tên viết tắt") Then
+                ' alias there breaks this check and the insert. An empty short code (a null cell)
+                ' is compared as "", the text the insert writes for it. The first duplicate pair
+                ' found is reported and stops the check; with no duplicates the function ends
+                ' without a Return and gives False.
+                If dong <> dong1 And Convert.ToString(GridView1.GetRowCellValue(dong, "Tên viết tắt")) = Convert.ToString(GridView1.GetRowCellValue(dong1, "Tên viết tắt")) Then
                     MsgBox("Tên viết tắt bị trùng tại dòng " & (dong + 1) & " và dòng " & (dong1 + 1))
                     Return True
                 End If
@@ -63,6 +64,9 @@ Public Class frmDiaChi
     End Function
 
     Private Sub cmdLuu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLuu.Click
+        ' Every stored row is rebuilt from the grid's rows, so rows hidden by a filter must be
+        ' shown again first or they would be deleted.
+        GridView1.ClearColumnsFilter()
         If CheckTenVietTat() Then
             Exit Sub
         End If
@@ -70,9 +74,9 @@ Public Class frmDiaChi
         Dim tp As New ClsDuLieu
         Dim strSQL As String
         ' The check runs first, so a duplicate leaves the stored table untouched; past this point
-        ' every stored row is deleted and rebuilt from the grid.
-        strSQL = "delete from tbl_diachi"
-        tp.ExeCuteNonquery(strSQL)
+        ' every stored row is deleted and rebuilt from the grid, in one batch and one transaction:
+        ' with xact_abort on, a failing insert rolls back the delete and the inserts before it.
+        strSQL = "set xact_abort on begin tran delete from tbl_diachi"
 
         ' Rows 0 to RowCount - 2 are written, the same range CheckTenVietTat checks, so the two
         ' loops must stay in step.
@@ -80,9 +84,9 @@ Public Class frmDiaChi
             ' The insert names no columns, so tbl_diachi must accept exactly these two values:
             ' short code, then address. Quotes are doubled to stay inside the N'...' literal, e.g.
             ' a'b becomes a''b.
-            strSQL = "insert into tbl_diachi values(N'" & Replace(Convert.ToString(GridView1.GetRowCellValue(dong, "Tên viết tắt")), "'", "''") & "',N'" & Replace(Convert.ToString(GridView1.GetRowCellValue(dong, "Địa chỉ")), "'", "''") & "')"
-            tp.ExeCuteNonquery(strSQL)
+            strSQL &= " insert into tbl_diachi values(N'" & Replace(Convert.ToString(GridView1.GetRowCellValue(dong, "Tên viết tắt")), "'", "''") & "',N'" & Replace(Convert.ToString(GridView1.GetRowCellValue(dong, "Địa chỉ")), "'", "''") & "')"
         Next
+        tp.ExeCuteNonquery(strSQL & " commit tran")
         LoadDiaChi()
         MsgBox("Cập nhật thành công")
     End Sub
@@ -97,11 +101,11 @@ Public Class frmDiaChi
     End Sub
 
     Private Sub cmdThoat_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdThoat.Enter, cmdXoaDong.Enter
-        Me.cmdThoat.BackColor = Color.FromArgb(ts_mauA, ts_mauR, ts_mauG, ts_mauB)
+        CType(sender, Button).BackColor = Color.FromArgb(ts_mauA, ts_mauR, ts_mauG, ts_mauB)
     End Sub
 
     Private Sub cmdThoat_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdThoat.Leave, cmdXoaDong.Leave
-        Me.cmdThoat.BackColor = Nothing
+        CType(sender, Button).BackColor = Nothing
     End Sub
 
     Private Sub cmdLuu_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdLuu.Enter

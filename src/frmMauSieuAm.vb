@@ -239,6 +239,9 @@ Public Class frmMauSieuAm
                     excute.ExeCuteNonquery(lenh)
 
                     LoadSieuAm()
+                    ' The new template sorts last under order by stt, and is the row Bỏ qua goes
+                    ' back to after an edit of it.
+                    indext = GridView1.RowCount - 1
                     MsgBox("Lưu thành công")
                     MoText(False)
                     MoButton(True, False, False, True, True)

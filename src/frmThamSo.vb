@@ -203,11 +203,11 @@ Public Class frmThamSo
     End Sub
 
     Private Sub cmdDong_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdDong.Enter, cmdCauHinh.Enter
-        cmdDong.BackColor = Color.FromArgb(ts_mauA, ts_mauR, ts_mauG, ts_mauB)
+        CType(sender, DevExpress.XtraEditors.SimpleButton).BackColor = Color.FromArgb(ts_mauA, ts_mauR, ts_mauG, ts_mauB)
     End Sub
 
     Private Sub cmdDong_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdDong.Leave, cmdCauHinh.Leave
-        cmdDong.BackColor = Color.Empty
+        CType(sender, DevExpress.XtraEditors.SimpleButton).BackColor = Color.Empty
     End Sub
 
     Private Sub cmdLuu_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdLuu.Enter

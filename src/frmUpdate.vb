@@ -31,6 +31,13 @@ Public Class frmUpdate
         vs = Application.ProductVersion
         ' When the stored version is equal to or higher than the program's, no step runs.
         If ts_FileVersion < vs Then
+            ' An older database keeps the sheet tables under their first names until version8
+            ' renames them, but version1 and version4 already build views on the new names, so
+            ' the names are moved before any step runs.
+            sql = "if exists(select * from sys.tables where name='tbl_ChiTietPhieuKham') and not exists(select * from sys.tables where name='tbl_ChiTietPhieuSieuAm') exec sp_rename 'tbl_ChiTietPhieuKham', 'tbl_ChiTietPhieuSieuAm'"
+            cl.ExeCuteNonquery(sql)
+            sql = "if exists(select * from sys.tables where name='tbl_PhieuKham') and not exists(select * from sys.tables where name='tbl_PhieuSieuAm') exec sp_rename 'tbl_PhieuKham', 'tbl_PhieuSieuAm'"
+            cl.ExeCuteNonquery(sql)
             ' Runs versionN for every N from the stored version up to vs - 1, in ascending order.
             ' Example: stored 5 and product 9 run version5, version6, version7 and version8,
             ' leaving FileVersion at 9. Order matters because later steps use objects made by
@@ -907,7 +914,7 @@ Public Class frmUpdate
         cl.ExeCuteNonquery(sql)
         sql = "if NOT exists(select * from tbl_ChiTietMauSieuAm where mamota='30') " & _
         " begin " & _
-        "insert into tbl_ChiTietMauSieuAm values(N'30',N'Bộ phận khác',N'Chưa phát hiện bất thường','03',11) " & _
+        "insert into tbl_ChiTietMauSieuAm values(N'30',N'Bộ phận khác',N'Chưa phát hiện bất thường','03',12) " & _
         "end"
         cl.ExeCuteNonquery(sql)
 

@@ -162,6 +162,21 @@ Public Class CataloguesTests
     End Sub
 
     <Fact>
+    Public Sub CancellingAnEditOfAJustSavedTemplateShowsThatTemplate()
+        Start()
+        db.ExeCuteNonquery("insert into tbl_MauSieuAm values('01',N'TỔNG QUÁT',N'',N'')")
+        Dim f As frmMauSieuAm = Open(New frmMauSieuAm)
+        ClickRow(f.gv, 0)
+        f.cmdMoi.PerformClick()
+        f.txtTenMau.Text = "PHỤ KHOA"
+        f.cmdLuu.PerformClick()
+        f.cmdSua.PerformClick()
+        f.txtTenMau.Text = "KHÁC"
+        f.cmdBoQua.PerformClick()
+        Assert.Equal({"02", "PHỤ KHOA"}, {f.txtMaSo.Text, f.txtTenMau.Text})
+    End Sub
+
+    <Fact>
     Public Sub TemplateSaveRefusesAnEmptyNameAndUsedCodesAndNames()
         Start()
         db.ExeCuteNonquery("insert into tbl_MauSieuAm values('01',N'TỔNG QUÁT',N'',N'')")
@@ -229,6 +244,41 @@ Public Class CataloguesTests
         f.cmdBoQuaSTT.PerformClick()
         Assert.Equal("1", Scalar("select stt from tbl_ChiTietMauSieuAm where mamota='03'"))
         Assert.True(f.cmdCapNhatSTT.Enabled And Not f.cmdLuuSTT.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub ANewTemplateLineAfterADeleteIsNumberedLast()
+        Start()
+        db.ExeCuteNonquery("insert into tbl_MauSieuAm values('01',N'TỔNG QUÁT',N'',N'')")
+        db.ExeCuteNonquery("insert into tbl_ChiTietMauSieuAm values('01',N'Gan',N'',N'01',1,1)")
+        db.ExeCuteNonquery("insert into tbl_ChiTietMauSieuAm values('02',N'Mật',N'',N'01',2,1)")
+        db.ExeCuteNonquery("insert into tbl_ChiTietMauSieuAm values('03',N'Lách',N'',N'01',3,1)")
+        Dim f As frmChiTietMauSieuAm = Open(New frmChiTietMauSieuAm)
+        ClickRow(f.gv, 0)
+        ClickRow(f.gv1, 0)
+        f.cmdXoa.PerformClick()
+        f.cmdMoi.PerformClick()
+        f.txtMota.Text = "Tụy"
+        f.cmdLuu.PerformClick()
+        Assert.Equal("Lưu thành công", Dialogs.LastMessage)
+        Assert.Equal("1", Scalar("select count(*) from tbl_ChiTietMauSieuAm where stt>=(select stt from tbl_ChiTietMauSieuAm where mamota='04')"))
+    End Sub
+
+    <Fact>
+    Public Sub CancellingAnEditOfAJustSavedTemplateLineShowsThatLine()
+        Start()
+        db.ExeCuteNonquery("insert into tbl_MauSieuAm values('01',N'TỔNG QUÁT',N'',N'')")
+        db.ExeCuteNonquery("insert into tbl_ChiTietMauSieuAm values('01',N'Gan',N'',N'01',1,1)")
+        Dim f As frmChiTietMauSieuAm = Open(New frmChiTietMauSieuAm)
+        ClickRow(f.gv, 0)
+        ClickRow(f.gv1, 0)
+        f.cmdMoi.PerformClick()
+        f.txtMota.Text = "Lách"
+        f.cmdLuu.PerformClick()
+        f.cmdSua.PerformClick()
+        f.txtMota.Text = "Thận"
+        f.cmdBoQua.PerformClick()
+        Assert.Equal({"02", "Lách"}, {f.txtMaSo.Text, f.txtMota.Text})
     End Sub
 
     <Fact>
@@ -337,6 +387,43 @@ Public Class CataloguesTests
     End Sub
 
     <Fact>
+    Public Sub AnAddressWithoutAbbreviationIsSaved()
+        Start()
+        Dim f As frmDiaChi = Open(New frmDiaChi)
+        TypeNewRow(f.gv, "", "Long Thạnh, Giồng Riềng")
+        f.cmdLuu.Focus()
+        f.cmdLuu.PerformClick()
+        Assert.Equal("Cập nhật thành công", Dialogs.LastMessage)
+        Assert.Equal("", Scalar("select tenviettat from tbl_diachi where tendiachi=N'Long Thạnh, Giồng Riềng'"))
+        Assert.Equal("12", Scalar("select count(*) from tbl_diachi"))
+    End Sub
+
+    <Fact>
+    Public Sub AddressSaveWithAFilterKeepsTheAddressesFilteredOut()
+        Start()
+        Dim f As frmDiaChi = Open(New frmDiaChi)
+        ' The auto-filter box of the short code, the first column shown.
+        Grid(f.gv).Controls.OfType(Of TextBox)().First(Function(b) b.Visible).Text = "vp"
+        Assert.Equal(2 + 1, f.GridView1.RowCount)
+        f.cmdLuu.PerformClick()
+        Assert.Equal("Cập nhật thành công", Dialogs.LastMessage)
+        Assert.Equal("11", Scalar("select count(*) from tbl_diachi"))
+    End Sub
+
+    <Fact>
+    Public Sub AddressSaveThatFailsKeepsTheStoredAddresses()
+        Start()
+        ' SQL Server refuses a short code longer than tenviettat's nvarchar(50); SQLite under the
+        ' stand-in keeps any length, so the column is given that limit as a check.
+        db.ExeCuteNonquery("alter table tbl_diachi add constraint CK_tbl_diachi_tenviettat check (len(tenviettat)<=50)")
+        Dim f As frmDiaChi = Open(New frmDiaChi)
+        TypeCell(f.gv, 5, "Tên viết tắt", New String("x"c, 51))
+        Assert.ThrowsAny(Of Exception)(Sub() f.cmdLuu.PerformClick())
+        Assert.Equal("11", Scalar("select count(*) from tbl_diachi"))
+        Assert.Equal("1", Scalar("select count(*) from tbl_diachi where tenviettat='tq'"))
+    End Sub
+
+    <Fact>
     Public Sub ParametersAreUpdatedCheckedAndTakeEffect()
         Dim m As frmMain = Start()
         db.ExeCuteNonquery("insert into tbl_Thamso values('version',N'Phiên bản',N'9','string',0)")
@@ -434,5 +521,21 @@ Public Class CataloguesTests
         wspeldedex.My.MyProject.Forms.frmMauSieuAm.Close()
         Assert.Equal(0, m.XtraTabbedMdiManager1.Pages.Count)
         Assert.True(m.barThamSo.Enabled And m.mnThamSo.Enabled)
+    End Sub
+
+    ' A database from before version8 still has the sheet tables under their first names.
+    <Fact>
+    Public Sub TheUpdateTakesADatabaseWithTheFirstSheetTableNames()
+        NewDatabase(False)
+        Dialogs.Reset()
+        db.ExeCuteNonquery("sp_rename tbl_ChiTietPhieuSieuAm, tbl_ChiTietPhieuKham")
+        db.ExeCuteNonquery("sp_rename tbl_PhieuSieuAm, tbl_PhieuKham")
+        ts_FileVersion = 0
+        Using f As New frmUpdate
+            f.ShowDialog()
+        End Using
+        Assert.Equal("9", Scalar("select FileVersion from tbl_update"))
+        Assert.Equal("0", Scalar("select count(*) from vTKBenhNhan"))
+        Assert.Equal("0", Scalar("select count(*) from vLocBN"))
     End Sub
 End Class

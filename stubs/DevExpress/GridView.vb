@@ -70,7 +70,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 If value Is _gc OrElse value Is Nothing OrElse _gc IsNot Nothing Then Return
                 _gc = value : _g = value.Grid
                 Hook(_g)
-                AddHandler value.FilterClose.Click, Sub() ClearFilter()
+                AddHandler value.FilterClose.Click, Sub() ClearColumnsFilter()
                 AddHandler value.NewRowPanel.Leave, AddressOf OnNewRowLeave
                 If value.MainView IsNot Me Then value.MainView = Me
                 ApplyLayout()
@@ -280,7 +280,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
             RaiseFocusChange()
         End Sub
 
-        Private Sub ClearFilter()
+        ' Empties every column's auto-filter (also the filter panel's close button).
+        Public Sub ClearColumnsFilter()
             _noFilterEvents = True
             For Each c In Columns
                 If c.FilterBox IsNot Nothing Then c.FilterBox.Text = ""

@@ -20,16 +20,19 @@ Public Class Engine
     ''' <summary>The current database ("": none, as master).</summary>
     Public Db As String = ""
     Private Toks As List(Of Tok), Pos As Integer, Res As List(Of Result), RefreshDbs As Boolean
+    ''' <summary>A BEGIN TRAN not yet committed or rolled back.</summary>
+    Private Tran As Boolean
     Private Shared ReadOnly Inv As CultureInfo = CultureInfo.InvariantCulture
     Private Shared ReadOnly Starters As New HashSet(Of String)(("SELECT INSERT UPDATE DELETE CREATE ALTER DROP IF BEGIN END ELSE " &
-        "BACKUP RESTORE EXEC EXECUTE DECLARE SET USE PRINT GO").Split(" "c))
+        "BACKUP RESTORE EXEC EXECUTE DECLARE SET USE PRINT GO COMMIT ROLLBACK").Split(" "c))
     Private Shared ReadOnly Catalog As New Dictionary(Of String, String) From {
         {"INFORMATION_SCHEMA.TABLES", "temp.is_tables"}, {"INFORMATION_SCHEMA.COLUMNS", "temp.is_columns"},
         {"SYS.TABLES", "temp.sys_tables"}, {"SYS.VIEWS", "temp.sys_views"}, {"SYS.OBJECTS", "temp.sys_objects"},
         {"SYS.DATABASES", "temp.sys_databases"}}
 
     ''' <summary>Runs a batch (the caller holds Server.Lock). Gives the results of the statements
-    ''' done; err gets the error that stopped the batch, if any.</summary>
+    ''' done; err gets the error that stopped the batch, if any, which also rolls back an open
+    ''' transaction, as SQL Server does with SET XACT_ABORT ON.</summary>
     Public Function Run(sql As String, params As Dictionary(Of String, Object), ByRef err As SqlErr) As List(Of Result)
         Res = New List(Of Result) : err = Nothing
         Try
@@ -40,6 +43,7 @@ Public Class Engine
         Catch ex As Exception
             err = MapError(ex)
         End Try
+        If err IsNot Nothing AndAlso Tran Then Tran = False : Exec("ROLLBACK")
         Return Res
     End Function
 
@@ -232,6 +236,7 @@ Public Class Engine
             Dim prev = Up(j - 1)
             If prev = "ON" AndAlso (u = "UPDATE" OrElse u = "DELETE") Then Continue For
             If u = "IF" AndAlso (prev = "TABLE" OrElse prev = "VIEW") Then Continue For
+            If u = "ROLLBACK" AndAlso prev = "WITH" Then Continue For ' ALTER DATABASE ... WITH ROLLBACK IMMEDIATE
             If u = "SELECT" AndAlso (glue OrElse prev = "UNION" OrElse prev = "ALL") Then
                 glue = False : Continue For
             End If
@@ -288,6 +293,8 @@ Public Class Engine
                     Db = Server.FindDb(n)
                     If Db Is Nothing Then Db = "" : Throw New SqlErr(911, "Database '" & n & "' does not exist. Make sure that the name is entered correctly.")
                 End If
+            Case "BEGIN" : Exec("BEGIN") : Tran = True ' BEGIN TRAN[SACTION]
+            Case "COMMIT", "ROLLBACK" : Exec(Up(s)) : Tran = False
             Case "SET", "PRINT", "GO" ' session options and messages: nothing to do here
             Case Else : Throw Syntax(s)
         End Select
