@@ -30,16 +30,16 @@ Public NotInheritable Class frmGioiThieu
             Exit Sub
         End If
         Dim filename = "CheckUpdate.txt"
-        DownloadFile("http://vendor.example/Update/Valdetia_sonic/CheckUpdate.txt", Application.StartupPath & "\" & filename)
+        If Not DownloadFile("http://vendor.example/Update/Valdetia_sonic/CheckUpdate.txt", Application.StartupPath & "\" & filename) Then Exit Sub
         Dim str() As String = IO.File.ReadAllLines(Application.StartupPath & "\" & filename)
 
         Dim versionCurrent = My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build & "." & My.Application.Info.Version.Revision
 
-        If str(0) <> versionCurrent Then
+        If str.Length > 0 AndAlso str(0) <> versionCurrent Then
             If vbYes = MsgBox("Phiên bản mới đã tìm thấy, bạn muốn cập nhật không?", vbYesNo) Then
-                DownloadFile("http://vendor.example/Update/Valdetia_sonic/AutoUpdate.exe", Application.StartupPath & "\" & "AutoUpdate.exe")
+                If Not DownloadFile("http://vendor.example/Update/Valdetia_sonic/AutoUpdate.exe", Application.StartupPath & "\" & "AutoUpdate.exe") Then Exit Sub
                 IO.Directory.CreateDirectory(Application.StartupPath & "\" & "temp")
-                DownloadFile("http://vendor.example/Update/Valdetia_sonic/" & str(0) & "/Valdetia sonic.exe", Application.StartupPath & "\" & "temp\Valdetia sonic.exe")
+                If Not DownloadFile("http://vendor.example/Update/Valdetia_sonic/" & str(0) & "/Valdetia sonic.exe", Application.StartupPath & "\" & "temp\Valdetia sonic.exe") Then Exit Sub
                 ModuleBien.ts_dongform = True
                 System.Diagnostics.Process.Start(Application.StartupPath & "\" & "AutoUpdate.exe")
                 System.Windows.Forms.Application.Exit()
@@ -49,18 +49,21 @@ Public NotInheritable Class frmGioiThieu
         End If
     End Sub
 
-    Private Sub DownloadFile(ByVal pathhost As String, ByVal pathlocal As String)
+    Private Function DownloadFile(ByVal pathhost As String, ByVal pathlocal As String) As Boolean
         Cursor = Cursors.WaitCursor
         Application.DoEvents()
         Try
-            Dim Client As New System.Net.WebClient()
-            Client.DownloadFile(pathhost, pathlocal)
+            Using Client As New System.Net.WebClient()
+                Client.DownloadFile(pathhost, pathlocal)
+            End Using
         Catch ex As Exception
             Cursor = Cursors.Default
             MessageBox.Show(ex.Message, "Download Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Return False
         End Try
         Cursor = Cursors.Default
-    End Sub
+        Return True
+    End Function
 
     Private Sub cmdChekUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdChekUpdate.Click
         CheckUpdate()

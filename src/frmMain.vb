@@ -410,7 +410,7 @@ Public Class frmMain
         If ts_fontNamerp <> "" Then
             ts_myFontrp = New System.Drawing.Font(ts_fontNamerp, ts_fontsizerp, FontStyle.Regular)
         Else
-            SetDefaultFont()
+            ts_fontNamerp = "Arial" : ts_fontsizerp = 11
             ts_myFontrp = New System.Drawing.Font(ts_fontNamerp, ts_fontsizerp, FontStyle.Regular)
         End If
 
@@ -446,19 +446,22 @@ Public Class frmMain
         frmFlash.Close()
         Application.DoEvents()
     End Sub
-    Private Sub DownloadFile(ByVal pathhost As String, ByVal pathlocal As String)
+    Private Function DownloadFile(ByVal pathhost As String, ByVal pathlocal As String) As Boolean
         Me.Cursor = Cursors.WaitCursor
         Application.DoEvents()
         Try
-            Dim client As New Net.WebClient()
-            client.DownloadFile(pathhost, pathlocal)
+            Using client As New Net.WebClient()
+                client.DownloadFile(pathhost, pathlocal)
+            End Using
         Catch ex As Exception
             Me.Cursor = Cursors.Default
             MessageBox.Show(ex.Message, "Download Error", MessageBoxButtons.OK, _
                 MessageBoxIcon.Exclamation)
+            Return False
         End Try
         Me.Cursor = Cursors.Default
-    End Sub
+        Return True
+    End Function
 
     Private Sub CheckUpdate()
         Dim clscheck As New ClsDuLieu
@@ -471,9 +474,9 @@ Public Class frmMain
             If host.Length > 0 AndAlso host(0) <> myFile Then
                 Dim answer As MsgBoxResult = MsgBox("Phần mềm đã có phiên bản mới, bạn muốn cập nhật không?", MsgBoxStyle.YesNo)
                 If answer = MsgBoxResult.Yes Then
-                    DownloadFile("http://updates.example/Update/Valdetia_sonic/AutoUpdate.exe", Application.StartupPath & "\" & "AutoUpdate.exe")
+                    If Not DownloadFile("http://updates.example/Update/Valdetia_sonic/AutoUpdate.exe", Application.StartupPath & "\" & "AutoUpdate.exe") Then Exit Sub
                     IO.Directory.CreateDirectory(Application.StartupPath & "\temp")
-                    DownloadFile("http://updates.example/Update/Valdetia_sonic/" & host(0) & "/Valdetia Sonic.exe", Application.StartupPath & "\temp\Valdetia Sonic.exe")
+                    If Not DownloadFile("http://updates.example/Update/Valdetia_sonic/" & host(0) & "/Valdetia Sonic.exe", Application.StartupPath & "\temp\Valdetia Sonic.exe") Then Exit Sub
                     ts_dongform = True
                     Process.Start(Application.StartupPath & "\" & "AutoUpdate.exe")
                     Application.Exit()
@@ -591,9 +594,7 @@ Public Class frmMain
         frmFlash.Close() : Application.DoEvents()
     End Sub
     Function MethodExist(ByVal frm As Form, ByVal MethodName As String) As Boolean
-        On Error Resume Next
-        CallByName(frm, MethodName, CallType.Method)
-        MethodExist = Err.Number <> 438
+        MethodExist = frm.GetType().GetMember(MethodName, Reflection.MemberTypes.Method, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Static Or Reflection.BindingFlags.IgnoreCase).Length > 0
     End Function
 
 End Class

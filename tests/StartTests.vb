@@ -135,4 +135,67 @@ Public Class StartTests
         Assert.Contains("New version in place: Valdetia sonic 9.0.0.1", report)
         Assert.True(main.IsDisposed)
     End Sub
+
+    ' The host stops serving the newer version once the program has fetched CheckUpdate.txt, so
+    ' the download of the new version that follows fails (404).
+    Private withdraw As System.Windows.Forms.Timer
+    Private Sub WithdrawnAfterTheCheck()
+        Dim fetched As String = Application.StartupPath & "\CheckUpdate.txt"
+        File.Delete(fetched)
+        withdraw = New System.Windows.Forms.Timer With {.Interval = 1}
+        AddHandler withdraw.Tick, Sub()
+                                      If Not File.Exists(fetched) OrElse File.ReadAllText(fetched) <> "9.0.0.1" Then Return
+                                      withdraw.Dispose()
+                                      File.Delete(Path.Combine(VendorFolder, "Update", "Valdetia_sonic", "CheckUpdate.txt"))
+                                  End Sub
+        withdraw.Start()
+    End Sub
+
+    <Fact>
+    Public Sub AFailedUpdateDownloadAtTheStartStartsNoUpdater()
+        Dim db As String = NewDatabase()
+        Dim main As frmMain = Nothing
+        Dim report As String = Updater(Sub()
+                                           WithdrawnAfterTheCheck()
+                                           main = Start(db, DialogResult.Yes, DialogResult.Yes)
+                                       End Sub)
+        Assert.Equal("Phần mềm đã có phiên bản mới, bạn muốn cập nhật không?", Dialogs.Messages(1))
+        Assert.Contains("404", Dialogs.Messages(2))
+        Assert.Null(report)
+        Assert.False(main.IsDisposed)
+        Leave(main)
+    End Sub
+
+    <Fact>
+    Public Sub AFailedOrEmptyUpdateCheckInTheAboutBoxGoesNoFurther()
+        EnsureServers()
+        Dim published As String = Path.Combine(VendorFolder, "Update", "Valdetia_sonic", "CheckUpdate.txt")
+        Using about As New frmGioiThieu
+            about.Show()
+            Try
+                File.Delete(published)
+                Dialogs.Reset()
+                about.cmdChekUpdate.PerformClick()
+                Assert.Single(Dialogs.Messages)
+                Assert.Contains("404", Dialogs.Messages(0))
+
+                File.WriteAllText(published, "")
+                Dialogs.Reset()
+                about.cmdChekUpdate.PerformClick()
+                Assert.Equal({"Không tìm thấy bản cập nhật mới"}, Dialogs.Messages)
+            Finally
+                File.WriteAllText(published, "9.0.0.0")
+            End Try
+
+            Dim report As String = Updater(Sub()
+                                               Dialogs.Reset(DialogResult.Yes)
+                                               WithdrawnAfterTheCheck()
+                                               about.cmdChekUpdate.PerformClick()
+                                           End Sub)
+            Assert.Equal("Phiên bản mới đã tìm thấy, bạn muốn cập nhật không?", Dialogs.Messages(0))
+            Assert.Contains("404", Dialogs.Messages(1))
+            Assert.Null(report)
+            Assert.False(about.IsDisposed)
+        End Using
+    End Sub
 End Class
