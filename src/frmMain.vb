@@ -597,7 +597,9 @@ Public Class frmMain
         frmFlash.Close() : Application.DoEvents()
     End Sub
     Function MethodExist(ByVal frm As Form, ByVal MethodName As String) As Boolean
-        MethodExist = frm.GetType().GetMember(MethodName, Reflection.MemberTypes.Method, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Static Or Reflection.BindingFlags.IgnoreCase).Length > 0
+        On Error Resume Next
+        CallByName(frm, MethodName, CallType.Method)
+        MethodExist = Err.Number <> 438
     End Function
 
 End Class
