@@ -138,11 +138,10 @@ Public Class StartTests
 
     ' The host stops serving the newer version once the program has fetched CheckUpdate.txt, so
     ' the download of the new version that follows fails (404).
-    Private withdraw As System.Windows.Forms.Timer
     Private Sub WithdrawnAfterTheCheck()
         Dim fetched As String = Application.StartupPath & "\CheckUpdate.txt"
         File.Delete(fetched)
-        withdraw = New System.Windows.Forms.Timer With {.Interval = 1}
+        Dim withdraw As New System.Windows.Forms.Timer With {.Interval = 1}
         AddHandler withdraw.Tick, Sub()
                                       If Not File.Exists(fetched) OrElse File.ReadAllText(fetched) <> "9.0.0.1" Then Return
                                       withdraw.Dispose()
