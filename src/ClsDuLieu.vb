@@ -105,9 +105,13 @@ Public Class ClsDuLieu
         Dim cn As SqlConnection = GetConnect()
         cn.Open()
         Dim cm As New SqlCommand(sql, cn)
-        Dim str As String = CStr(cm.ExecuteScalar())
-        cm.Dispose()
-        cn.Dispose()
+        Dim str As String
+        Try
+            str = CStr(cm.ExecuteScalar())
+        Finally
+            cm.Dispose()
+            cn.Dispose()
+        End Try
         Return str
     End Function
 
