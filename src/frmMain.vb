@@ -597,9 +597,7 @@ Public Class frmMain
         frmFlash.Close() : Application.DoEvents()
     End Sub
     Function MethodExist(ByVal frm As Form, ByVal MethodName As String) As Boolean
-        On Error Resume Next
-        CallByName(frm, MethodName, CallType.Method)
-        MethodExist = Err.Number <> 438
+        MethodExist = frm.GetType().GetMember(MethodName, Reflection.MemberTypes.Method, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Static Or Reflection.BindingFlags.IgnoreCase).Length > 0
     End Function
 
 End Class
