@@ -26,12 +26,12 @@ Public Class frmBacSi
     ''' KeyPreview is on in the designer, so Escape closes the form even while a child control has
     ''' focus.
     ''' </summary>
-    Private Sub frmChonLoai_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmBacSi_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
     End Sub
-    Private Sub frmChonLoai_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmBacSi_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' This replaces the designer's ActiveCaption colour with the focused-row colour from the
         ' user's settings.
         GridView1.Appearance.FocusedRow.BackColor = Color.FromArgb(ts_maugA, ts_maugR, ts_maugG, ts_maugB)
@@ -251,7 +251,7 @@ Public Class frmBacSi
         txtTenBS.BackColor = Color.FromArgb(ts_mauA, ts_mauR, ts_mauG, ts_mauB)
     End Sub
 
-    Private Sub txtTenLoai_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtTenBS.KeyDown
+    Private Sub txtTenBS_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtTenBS.KeyDown
         ' Enter moves focus to Save; it does not save.
         If e.KeyCode = Keys.Enter Then
             cmdLuu.Focus()

@@ -64,7 +64,7 @@ Public Class frmCauHinhKetNoi
         ts_dongform = False
         Me.Close()
     End Sub
-    Private Sub cmdCapNhat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdKetNoi.Click
+    Private Sub cmdKetNoi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdKetNoi.Click
         If txtMaychu.Text = "" Then
             MessageBox.Show("Chưa nhập tên máy chủ", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) : Exit Sub
         End If
@@ -101,12 +101,12 @@ Public Class frmCauHinhKetNoi
             MessageBox.Show("Không thể kết nối với máy chủ cơ sở dữ liệu", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End If
     End Sub
-    Private Sub cobMaychu_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtMaychu.KeyDown
+    Private Sub txtMaychu_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtMaychu.KeyDown
         If e.KeyCode = Keys.Enter Then
             txtTCSDL.Focus()
         End If
     End Sub
-    Private Sub cobTCSDL_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtTCSDL.KeyDown
+    Private Sub txtTCSDL_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtTCSDL.KeyDown
         number = False 'Thiết lập LAST KEY là <> SPACE
 
         If e.KeyCode = Keys.Enter Then
@@ -128,7 +128,7 @@ Public Class frmCauHinhKetNoi
     End Sub
     Private Sub txtMatKhau_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtMatKhau.KeyDown
         If e.KeyCode = Keys.Enter Then
-            cmdCapNhat_Click(sender, e)
+            cmdKetNoi_Click(sender, e)
         ElseIf e.KeyCode = Keys.Left And txtMatKhau.SelectionStart <= 0 Then
             txtTaiKhoan.Focus()
         End If

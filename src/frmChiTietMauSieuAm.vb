@@ -130,7 +130,7 @@ Public Class frmChiTietMauSieuAm
         GridView2.Columns(3).OptionsColumn.AllowEdit = False
         GridView2.Columns(4).OptionsColumn.AllowEdit = False
     End Sub
-    Private Sub frmMauSieuAm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmChiTietMauSieuAm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         moi = False
         sua = False
         MoText(False)

@@ -841,7 +841,7 @@ Public Class frmDangKy
         cmdXem.BackColor = Nothing
     End Sub
 
-    Private Sub cmdXemKQEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdXemKQ.Enter
+    Private Sub cmdXemKQ_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdXemKQ.Enter
         cmdXemKQ.BackColor = Color.FromArgb(ts_mauA, ts_mauR, ts_mauG, ts_mauB)
     End Sub
 

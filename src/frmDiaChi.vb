@@ -26,7 +26,7 @@ Public Class frmDiaChi
         GridView1.Columns(2).OptionsFilter.AutoFilterCondition = DevExpress.XtraGrid.Columns.AutoFilterCondition.Contains
     End Sub
 
-    Private Sub frmMauSieuAm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmDiaChi_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LoadDiaChi()
         GridView1.Appearance.FocusedRow.BackColor = Color.FromArgb(ts_maugA, ts_maugR, ts_maugG, ts_maugB)
         SetFont()
@@ -130,7 +130,7 @@ Public Class frmDiaChi
         End If
     End Sub
 
-    Private Sub cdmXoaDong_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdXoaDong.Click
+    Private Sub cmdXoaDong_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdXoaDong.Click
         If GridView1.FocusedRowHandle >= 0 Then
             GridView1.DeleteRow(GridView1.FocusedRowHandle)
             ' The stored table changes only when cmdLuu is pressed.

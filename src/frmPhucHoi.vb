@@ -26,7 +26,7 @@ Public Class frmPhucHoi
                 Me.Close()
             End If
         End Sub
-        Private Sub frmSaoLuu_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Private Sub frmPhucHoi_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
             ts_nhanflash = "Đang nạp..."
             frmFlash.Show()
             Application.DoEvents()

@@ -190,7 +190,7 @@ Partial Public Class frmSieuAm
         End If
     End Sub
 
-    Private Sub frmMauSieuAm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmSieuAm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         txtMaBN.Text = frmDangKy.txtMaBN.Text
         txtHoTen.Text = frmDangKy.txtHoTen.Text
         txtTuoi.Text = frmDangKy.txtTuoi.Text
