@@ -109,15 +109,15 @@ Public Class frmCauHinh
         ts_mauG = colorMtext.Color.G
         ts_mauB = colorMtext.Color.B
         Dim sql As String
-        Dim clstc21hs As New ClsDuLieu
+        Dim cls As New ClsDuLieu
         sql = "update tbl_config set gt=N'" & ts_mauA & "' where macf='colortexta'"
-        clstc21hs.ExeCuteNonquery(sql)
+        cls.ExeCuteNonquery(sql)
         sql = "update tbl_config set gt=N'" & ts_mauR & "' where macf='colortextr'"
-        clstc21hs.ExeCuteNonquery(sql)
+        cls.ExeCuteNonquery(sql)
         sql = "update tbl_config set gt=N'" & ts_mauG & "' where macf='colortextg'"
-        clstc21hs.ExeCuteNonquery(sql)
+        cls.ExeCuteNonquery(sql)
         sql = "update tbl_config set gt=N'" & ts_mauB & "' where macf='colortextb'"
-        clstc21hs.ExeCuteNonquery(sql)
+        cls.ExeCuteNonquery(sql)
 
         ts_maugA = colorMGrid.Color.A
         ts_maugR = colorMGrid.Color.R
@@ -156,76 +156,76 @@ Public Class frmCauHinh
         ' written.
         frmThamSo.GridView1.Appearance.FocusedRow.BackColor = Color.FromArgb(ts_maugA, ts_maugR, ts_maugG, ts_maugB)
         sql = "update tbl_config set gt=N'" & ts_maugA & "' where macf='colorgrida'"
-        clstc21hs.ExeCuteNonquery(sql)
+        cls.ExeCuteNonquery(sql)
         sql = "update tbl_config set gt=N'" & ts_maugR & "' where macf='colorgridr'"
-        clstc21hs.ExeCuteNonquery(sql)
+        cls.ExeCuteNonquery(sql)
         sql = "update tbl_config set gt=N'" & ts_maugG & "' where macf='colorgridg'"
-        clstc21hs.ExeCuteNonquery(sql)
+        cls.ExeCuteNonquery(sql)
         sql = "update tbl_config set gt=N'" & ts_maugB & "' where macf='colorgridb'"
-        clstc21hs.ExeCuteNonquery(sql)
+        cls.ExeCuteNonquery(sql)
 
         sql = "update tbl_config set gt=N'" & ts_colortieudeA & "' where macf='colortieudeA'"
-        clstc21hs.ExeCuteNonquery(sql)
+        cls.ExeCuteNonquery(sql)
         sql = "update tbl_config set gt=N'" & ts_colortieudeR & "' where macf='colortieudeR'"
-        clstc21hs.ExeCuteNonquery(sql)
+        cls.ExeCuteNonquery(sql)
         sql = "update tbl_config set gt=N'" & ts_colortieudeG & "' where macf='colortieudeG'"
-        clstc21hs.ExeCuteNonquery(sql)
+        cls.ExeCuteNonquery(sql)
         sql = "update tbl_config set gt=N'" & ts_colortieudeB & "' where macf='colortieudeB'"
-        clstc21hs.ExeCuteNonquery(sql)
+        cls.ExeCuteNonquery(sql)
 
         sql = "update tbl_config set gt=N'" & ts_colortenphieuA & "' where macf='colortenphieuA'"
-        clstc21hs.ExeCuteNonquery(sql)
+        cls.ExeCuteNonquery(sql)
         sql = "update tbl_config set gt=N'" & ts_colortenphieuR & "' where macf='colortenphieuR'"
-        clstc21hs.ExeCuteNonquery(sql)
+        cls.ExeCuteNonquery(sql)
         sql = "update tbl_config set gt=N'" & ts_colortenphieuG & "' where macf='colortenphieuG'"
-        clstc21hs.ExeCuteNonquery(sql)
+        cls.ExeCuteNonquery(sql)
         sql = "update tbl_config set gt=N'" & ts_colortenphieuB & "' where macf='colortenphieuB'"
-        clstc21hs.ExeCuteNonquery(sql)
+        cls.ExeCuteNonquery(sql)
 
         sql = "update tbl_config set gt=N'" & ts_colorbnA & "' where macf='colorbnA'"
-        clstc21hs.ExeCuteNonquery(sql)
+        cls.ExeCuteNonquery(sql)
         sql = "update tbl_config set gt=N'" & ts_colorbnR & "' where macf='colorbnR'"
-        clstc21hs.ExeCuteNonquery(sql)
+        cls.ExeCuteNonquery(sql)
         sql = "update tbl_config set gt=N'" & ts_colorbnG & "' where macf='colorbnG'"
-        clstc21hs.ExeCuteNonquery(sql)
+        cls.ExeCuteNonquery(sql)
         sql = "update tbl_config set gt=N'" & ts_colorbnB & "' where macf='colorbnB'"
-        clstc21hs.ExeCuteNonquery(sql)
+        cls.ExeCuteNonquery(sql)
 
         sql = "update tbl_config set gt=N'" & ts_colordetailA & "' where macf='colordetailA'"
-        clstc21hs.ExeCuteNonquery(sql)
+        cls.ExeCuteNonquery(sql)
         sql = "update tbl_config set gt=N'" & ts_colordetailR & "' where macf='colordetailR'"
-        clstc21hs.ExeCuteNonquery(sql)
+        cls.ExeCuteNonquery(sql)
         sql = "update tbl_config set gt=N'" & ts_colordetailG & "' where macf='colordetailG'"
-        clstc21hs.ExeCuteNonquery(sql)
+        cls.ExeCuteNonquery(sql)
         sql = "update tbl_config set gt=N'" & ts_colordetailB & "' where macf='colordetailB'"
-        clstc21hs.ExeCuteNonquery(sql)
+        cls.ExeCuteNonquery(sql)
 
         sql = "update tbl_config set gt=N'" & ts_colorketluanA & "' where macf='colorketluanA'"
-        clstc21hs.ExeCuteNonquery(sql)
+        cls.ExeCuteNonquery(sql)
         sql = "update tbl_config set gt=N'" & ts_colorketluanR & "' where macf='colorketluanR'"
-        clstc21hs.ExeCuteNonquery(sql)
+        cls.ExeCuteNonquery(sql)
         sql = "update tbl_config set gt=N'" & ts_colorketluanG & "' where macf='colorketluanG'"
-        clstc21hs.ExeCuteNonquery(sql)
+        cls.ExeCuteNonquery(sql)
         sql = "update tbl_config set gt=N'" & ts_colorketluanB & "' where macf='colorketluanB'"
-        clstc21hs.ExeCuteNonquery(sql)
+        cls.ExeCuteNonquery(sql)
 
         sql = "update tbl_config set gt=N'" & ts_colorsoganA & "' where macf='colorsoganA'"
-        clstc21hs.ExeCuteNonquery(sql)
+        cls.ExeCuteNonquery(sql)
         sql = "update tbl_config set gt=N'" & ts_colorsoganR & "' where macf='colorsoganR'"
-        clstc21hs.ExeCuteNonquery(sql)
+        cls.ExeCuteNonquery(sql)
         sql = "update tbl_config set gt=N'" & ts_colorsoganG & "' where macf='colorsoganG'"
-        clstc21hs.ExeCuteNonquery(sql)
+        cls.ExeCuteNonquery(sql)
         sql = "update tbl_config set gt=N'" & ts_colorsoganB & "' where macf='colorsoganB'"
-        clstc21hs.ExeCuteNonquery(sql)
+        cls.ExeCuteNonquery(sql)
 
         sql = "update tbl_config set gt=N'" & ts_colorbsA & "' where macf='colorbsA'"
-        clstc21hs.ExeCuteNonquery(sql)
+        cls.ExeCuteNonquery(sql)
         sql = "update tbl_config set gt=N'" & ts_colorbsR & "' where macf='colorbsR'"
-        clstc21hs.ExeCuteNonquery(sql)
+        cls.ExeCuteNonquery(sql)
         sql = "update tbl_config set gt=N'" & ts_colorbsG & "' where macf='colorbsG'"
-        clstc21hs.ExeCuteNonquery(sql)
+        cls.ExeCuteNonquery(sql)
         sql = "update tbl_config set gt=N'" & ts_colorbsB & "' where macf='colorbsB'"
-        clstc21hs.ExeCuteNonquery(sql)
+        cls.ExeCuteNonquery(sql)
 
         ' The font boxes are read-only and filled only by the font dialog, which writes the size
         ' in the machine's culture. CDbl reads it in that culture too, so "12,75" under a comma
@@ -235,17 +235,17 @@ Public Class frmCauHinh
         ' Doubling single quotes keeps a font name containing an apostrophe inside the SQL string
         ' literal.
         sql = "update tbl_config set gt=N'" & Replace(ts_fontName, "'", "''") & "' where macf='fontname'"
-        clstc21hs.ExeCuteNonquery(sql)
+        cls.ExeCuteNonquery(sql)
         sql = "update tbl_config set gt=N'" & ts_fontsize & "' where macf='fontsize'"
-        clstc21hs.ExeCuteNonquery(sql)
+        cls.ExeCuteNonquery(sql)
         ' Width and height are typed freely. Val gives 0 for text with no leading number, and 300
         ' for "300px".
         ts_withimg = Val(txtRong.Text)
         ts_heightimg = Val(txtCao.Text)
         sql = "update tbl_config set gt=N'" & ts_withimg & "' where macf='sizewith'"
-        clstc21hs.ExeCuteNonquery(sql)
+        cls.ExeCuteNonquery(sql)
         sql = "update tbl_config set gt=N'" & ts_heightimg & "' where macf='sizeheight'"
-        clstc21hs.ExeCuteNonquery(sql)
+        cls.ExeCuteNonquery(sql)
 
         ' Flags are saved as 1 or 0, matching the test used when loading.
         If chkSogan4d.Checked = True Then
@@ -264,18 +264,18 @@ Public Class frmCauHinh
             ts_ansophieurp = 0
         End If
         sql = "update tbl_config set gt=N'" & ts_sogan4d & "' where macf='sogan4d'"
-        clstc21hs.ExeCuteNonquery(sql)
+        cls.ExeCuteNonquery(sql)
         sql = "update tbl_config set gt=N'" & ts_mosophieurp & "' where macf='mosophieurp'"
-        clstc21hs.ExeCuteNonquery(sql)
+        cls.ExeCuteNonquery(sql)
         sql = "update tbl_config set gt=N'" & ts_ansophieurp & "' where macf='ansophieurp'"
-        clstc21hs.ExeCuteNonquery(sql)
+        cls.ExeCuteNonquery(sql)
 
         ts_fontNamerp = txtFontNamerp.Text
         ts_fontsizerp = CDbl(txtFontSizerp.Text)
         sql = "update tbl_config set gt=N'" & Replace(ts_fontNamerp, "'", "''") & "' where macf='fontNamerp'"
-        clstc21hs.ExeCuteNonquery(sql)
+        cls.ExeCuteNonquery(sql)
         sql = "update tbl_config set gt=N'" & ts_fontsizerp & "' where macf='fontsizerp'"
-        clstc21hs.ExeCuteNonquery(sql)
+        cls.ExeCuteNonquery(sql)
 
         ' The fonts are rebuilt only after every row is written. The Font constructor throws for a
         ' size of zero or less, and by then the values are already saved.
@@ -285,7 +285,7 @@ Public Class frmCauHinh
 
         ' Runs after all writes, and before this form and the two other forms restyle themselves
         ' from the globals.
-        clstc21hs.LoadConfig()
+        cls.LoadConfig()
         SetFont()
         frmThamSo.SetFont()
         frmMain.setFont()

@@ -223,9 +223,9 @@ Public Class frmDangKy
             lblNgayLap.Left = txtSP.Left + txtSP.Width
             dNgaylap.Left = lblNgayLap.Left + lblNgayLap.Width
             ' chkLoc is sized to its caption, and the date editor and Xem button follow it.
-            Dim DK As Size = chkLoc.CalcBestSize
-            chkLoc.Width = DK.Width
-            chkLoc.Height = DK.Height
+            Dim bestSize As Size = chkLoc.CalcBestSize
+            chkLoc.Width = bestSize.Width
+            chkLoc.Height = bestSize.Height
             dNgayLoc.Left = chkLoc.Width
             cmdXem.Left = chkLoc.Width + dNgayLoc.Width
         End If
@@ -549,9 +549,9 @@ Public Class frmDangKy
                 MsgBox("Đường dẫn lưu hình không tồn tại")
             Else
                 Dim dl As New ClsDuLieu
-                Dim dec As String
-                dec = "select * from tbl_phieusieuam where mabn='" & SqlStr(txtMaBN.Text) & "'"
-                Dim dres As SqlClient.SqlDataReader = dl.ExeCuteReader(dec)
+                Dim sql As String
+                sql = "select * from tbl_phieusieuam where mabn='" & SqlStr(txtMaBN.Text) & "'"
+                Dim dres As SqlClient.SqlDataReader = dl.ExeCuteReader(sql)
                 If dres.Read Then
                     dres.Close()
                     If MsgBoxResult.Yes = MsgBox("Bệnh nhân này có phiếu siêu âm" & Chr(13) & "Nếu xóa bệnh này thì các phiếu siêu âm sẽ mất. Bạn muốn xóa không?(Y/N)", MsgBoxStyle.YesNo) Then

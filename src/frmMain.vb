@@ -400,9 +400,9 @@ Public Class frmMain
         End If
     End Sub
     Private Sub Khoidong()
-        Dim purs As New ClsDuLieu
-        purs.LoadConfig()
-        purs.DocThamSo()
+        Dim cls As New ClsDuLieu
+        cls.LoadConfig()
+        cls.DocThamSo()
         If ts_fontName <> "" Then
             ts_myFont = New System.Drawing.Font(ts_fontName, ts_fontsize, FontStyle.Regular)
         Else
@@ -469,12 +469,12 @@ Public Class frmMain
     Private Sub CheckUpdate()
         Dim clscheck As New ClsDuLieu
         If clscheck.IsConnectionAvailable Then
-            Dim myFile As String
+            Dim versionCurrent As String
             DownloadFile("http://updates.example/Update/Valdetia_sonic/CheckUpdate.txt", Application.StartupPath & "\" & "CheckUpdate.txt")
             If Not IO.File.Exists(Application.StartupPath & "\" & "CheckUpdate.txt") Then Exit Sub
             Dim host() As String = IO.File.ReadAllLines(Application.StartupPath & "\" & "CheckUpdate.txt")
-            myFile = My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build & "." & My.Application.Info.Version.Revision
-            If host.Length > 0 AndAlso host(0) <> myFile Then
+            versionCurrent = My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build & "." & My.Application.Info.Version.Revision
+            If host.Length > 0 AndAlso host(0) <> versionCurrent Then
                 Dim answer As MsgBoxResult = MsgBox("Phần mềm đã có phiên bản mới, bạn muốn cập nhật không?", MsgBoxStyle.YesNo)
                 If answer = MsgBoxResult.Yes Then
                     If Not DownloadFile("http://updates.example/Update/Valdetia_sonic/AutoUpdate.exe", Application.StartupPath & "\" & "AutoUpdate.exe") Then Exit Sub

@@ -73,7 +73,6 @@ Public Class frmPhucHoi
         Private Sub query(ByVal que As String)
             Dim cm As SqlCommand
             Dim co As SqlConnection = Nothing
-            Dim ss As String
 
             ts_nhanflash = "Đang phục hồi..."
             frmFlash.Show()
@@ -81,8 +80,7 @@ Public Class frmPhucHoi
             Try
                 ' No target database is named in the connection, so this session does not hold the
                 ' database it restores.
-                ss = "Server=" & txtMaychu.Text & ";Database='';User Id=" & taikhoankn & ";Password=" & matkhaukn
-                co = New SqlConnection(ss)
+                co = New SqlConnection("Server=" & txtMaychu.Text & ";Database='';User Id=" & taikhoankn & ";Password=" & matkhaukn)
                 co.Open()
                 ' The existing database is kept until the restore replaces it (WITH REPLACE), so a
                 ' failed restore leaves it as it was. SINGLE_USER WITH ROLLBACK IMMEDIATE disconnects

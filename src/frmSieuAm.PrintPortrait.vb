@@ -98,27 +98,27 @@ Partial Public Class frmSieuAm
 
         Dim objParam As New MsSqlConnectionParameters(servername, databasename, taikhoankn, matkhaukn, MsSqlAuthorizationType.SqlServer)
         Dim sqlDataSource As New SqlDataSource(objParam)
-        Dim staffQuery As New DevExpress.DataAccess.Sql.CustomSqlQuery
-        staffQuery.Name = "CustomSqlQuery"
+        Dim query As New DevExpress.DataAccess.Sql.CustomSqlQuery
+        query.Name = "CustomSqlQuery"
         ' Finding rows come back in stt order, so the report lists them in the order they were
         ' entered. The ticket number goes in as a parameter, not spliced into the SQL.
-        staffQuery.Sql = "SELECT tenmota, diengiai FROM tbl_ChiTietPhieuSieuAm where sophieu=@sophieu ORDER BY stt"
-        staffQuery.Parameters.Add(New QueryParameter("sophieu", GetType(String), txtSoPhieu.Text))
-        sqlDataSource.Queries.Add(staffQuery)
+        query.Sql = "SELECT tenmota, diengiai FROM tbl_ChiTietPhieuSieuAm where sophieu=@sophieu ORDER BY stt"
+        query.Parameters.Add(New QueryParameter("sophieu", GetType(String), txtSoPhieu.Text))
+        sqlDataSource.Queries.Add(query)
 
         objRp.DataSource = sqlDataSource
         ' DataMember has to equal the query Name, or the report's detail band binds to nothing.
-        objRp.DataMember = staffQuery.Name
+        objRp.DataMember = query.Name
         ' The document is built before the viewer gets it, so the viewer opens with its pages
         ' ready.
         objRp.CreateDocument()
-        Dim frmIn As New frmIn
-        frmIn.Text = "In kết quả"
-        frmIn.DocumentViewer1.DocumentSource = objRp
-        frmIn.WindowState = FormWindowState.Maximized
-        frmIn.MdiParent = frmMain
-        frmIn.Show()
-        frmIn.Focus()
+        Dim frmKetQua As New frmIn
+        frmKetQua.Text = "In kết quả"
+        frmKetQua.DocumentViewer1.DocumentSource = objRp
+        frmKetQua.WindowState = FormWindowState.Maximized
+        frmKetQua.MdiParent = frmMain
+        frmKetQua.Show()
+        frmKetQua.Focus()
         frmFlash.Close()
         Application.DoEvents()
     End Sub

@@ -278,11 +278,11 @@ Partial Public Class frmSieuAm
         MoText(True)
         XoaText()
         MoButton(False, True, True, False, False, False, True, True)
-        Dim id As ClsDuLieu = New ClsDuLieu
+        Dim db As ClsDuLieu = New ClsDuLieu
 
         ' The report number is the next sophieu in tbl_phieusieuam, and the date is today's,
         ' written day/month/year.
-        txtSoPhieu.Text = id.NextId2("tbl_phieusieuam", "sophieu")
+        txtSoPhieu.Text = db.NextId2("tbl_phieusieuam", "sophieu")
         txtNgayTH.Text = Format(Now.Date, "dd/MM/yyyy")
 
         ' The template rows are chosen by the code in cobMaMau, not by the name shown in
