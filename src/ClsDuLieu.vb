@@ -33,10 +33,10 @@ Public Class ClsDuLieu
         ' The file must hold exactly four lines, in this order: server, database, login, password.
         ' Any other count leaves the current settings unchanged.
         If str.Length = 4 Then
-            servername = str(0).ToString
-            databasename = str(1).ToString
-            taikhoankn = str(2).ToString
-            matkhaukn = str(3).ToString
+            servername = str(0)
+            databasename = str(1)
+            taikhoankn = str(2)
+            matkhaukn = str(3)
             Return True
         Else
             Return False

@@ -3,9 +3,9 @@ Imports Microsoft.Win32
 Public Class frmMain
     Private Sub frmMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If (ts_dongform = False) Then
-            Dim answer As MsgBoxResult
+            Dim answer As DialogResult
             answer = MessageBox.Show("Thoát khỏi chương trình. Anh (chị) muốn sao lưu dữ liệu không? (Y/N)", "Thông báo", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
-            If answer = MsgBoxResult.Yes Then
+            If answer = DialogResult.Yes Then
                 ts_nhanflash = "Đang sao lưu..."
                 frmFlash.Show()
                 Application.DoEvents()
@@ -25,7 +25,7 @@ Public Class frmMain
                 frmFlash.Close()
                 Application.DoEvents()
 
-            ElseIf (answer = MsgBoxResult.Cancel) Then
+            ElseIf (answer = DialogResult.Cancel) Then
                 e.Cancel = True
             End If
         Else
@@ -97,10 +97,10 @@ Public Class frmMain
             Me.Font = ts_myFont
             mnStrip.Font = ts_myFont
             StatusStrip1.Font = ts_myFont
-            StatusStrip1.Font = New System.Drawing.Font(ts_fontName, CInt(ts_fontsize) - 1, FontStyle.Regular)
+            StatusStrip1.Font = New System.Drawing.Font(ts_fontName, ts_fontsize - 1, FontStyle.Regular)
             barLeft.Font = ts_myFont
             barLeft.Appearance.Item.Font = ts_myFont
-            barLeft.Appearance.ItemHotTracked.Font = New System.Drawing.Font(ts_fontName, CInt(ts_fontsize) + 1, FontStyle.Bold)
+            barLeft.Appearance.ItemHotTracked.Font = New System.Drawing.Font(ts_fontName, ts_fontsize + 1, FontStyle.Bold)
             barLeft.Appearance.ItemPressed.Font = ts_myFont
             barLeft.Appearance.ItemDisabled.Font = ts_myFont
             barLeft.Appearance.GroupHeader.Font = ts_myFont
@@ -110,9 +110,9 @@ Public Class frmMain
 
             XtraTabbedMdiManager1.Appearance.Font = ts_myFont
             XtraTabbedMdiManager1.AppearancePage.Header.Font = ts_myFont
-            XtraTabbedMdiManager1.AppearancePage.HeaderActive.Font = New System.Drawing.Font(ts_fontName, CInt(ts_fontsize) + 1, FontStyle.Bold)
+            XtraTabbedMdiManager1.AppearancePage.HeaderActive.Font = New System.Drawing.Font(ts_fontName, ts_fontsize + 1, FontStyle.Bold)
             XtraTabbedMdiManager1.AppearancePage.HeaderDisabled.Font = ts_myFont
-            XtraTabbedMdiManager1.AppearancePage.HeaderHotTracked.Font = New System.Drawing.Font(ts_fontName, CInt(ts_fontsize) + 1, FontStyle.Bold)
+            XtraTabbedMdiManager1.AppearancePage.HeaderHotTracked.Font = New System.Drawing.Font(ts_fontName, ts_fontsize + 1, FontStyle.Bold)
             XtraTabbedMdiManager1.AppearancePage.PageClient.Font = ts_myFont
         End If
     End Sub

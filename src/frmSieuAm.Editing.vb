@@ -350,9 +350,9 @@ Partial Public Class frmSieuAm
     End Sub
 
     Private Sub txtTaiKham_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txtTaiKham.KeyDown
-        ' Key 13 is Enter. Enter moves focus along the entry order: doctor, template, diagnosis,
+        ' Enter moves focus along the entry order: doctor, template, diagnosis,
         ' grid or conclusion, advice, follow-up, capture.
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             cmdChup.Focus()
         End If
     End Sub
@@ -362,7 +362,7 @@ Partial Public Class frmSieuAm
     End Sub
 
     Private Sub txtKetLuan_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txtKetLuan.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             txtLoiDan.Focus()
         End If
     End Sub
@@ -372,7 +372,7 @@ Partial Public Class frmSieuAm
     End Sub
 
     Private Sub txtLoiDan_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txtLoiDan.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             txtTaiKham.Focus()
         End If
     End Sub
@@ -465,7 +465,7 @@ Partial Public Class frmSieuAm
     End Sub
 
     Private Sub cobTenBS_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles cobTenBS.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             cobTenMau.Focus()
         End If
     End Sub
@@ -485,13 +485,13 @@ Partial Public Class frmSieuAm
     End Sub
 
     Private Sub cobTenMau_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles cobTenMau.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             txtChandoan.Focus()
         End If
     End Sub
 
     Private Sub txtChandoan_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txtChandoan.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             ' With rows present, Enter opens the "Diễn giải" cell of the first row for editing. An
             ' empty grid skips straight to the conclusion.
             If GridView1.RowCount > 0 Then
