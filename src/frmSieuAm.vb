@@ -1,6 +1,5 @@
 Imports System.ComponentModel
 Imports System.Data
-Imports Belnotor.Data
 Imports System.Data.Sql
 Imports System.Data.SqlClient
 Imports System.Runtime.InteropServices
