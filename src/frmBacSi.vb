@@ -96,7 +96,7 @@ Public Class frmBacSi
         sql = "SELECT mabs as [Mã BS], tenbs as [Tên BS] from tbl_bacsi order by stt"
 
         dt_adapter = New SqlDataAdapter(sql, connectstring)
-        dt_table = New DataTable("tbl_loai")
+        dt_table = New DataTable("tbl_bacsi")
         dt_adapter.Fill(dt_table)
 
         dt_view = New DataView(dt_table)

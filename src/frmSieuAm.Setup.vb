@@ -199,15 +199,15 @@ Partial Public Class frmSieuAm
     ''' on the UI thread. bmp therefore always holds the latest frame, replaced up to the rate
     ''' requested in LoadDevice.
     ''' </summary>
-    Private Sub captured(ByVal sender As Object, ByVal EventArgs As NewFrameEventArgs)
+    Private Sub captured(ByVal sender As Object, ByVal e As NewFrameEventArgs)
 
         ' A frame that comes once the form's window is gone has nowhere to go and is dropped.
         If Not IsHandleCreated Then Exit Sub
         ' AForge disposes Frame once this handler returns, so the stored still and the preview
         ' each take their own clone. Sharing one Bitmap would leave them both pointing at the same
         ' image, which the preview could be painting while bmp is read.
-        Dim anh As Bitmap = CType(EventArgs.Frame.Clone(), Bitmap)
-        Dim xem As Bitmap = CType(EventArgs.Frame.Clone(), Bitmap)
+        Dim anh As Bitmap = CType(e.Frame.Clone(), Bitmap)
+        Dim xem As Bitmap = CType(e.Frame.Clone(), Bitmap)
         ' BeginInvoke does not wait, so camera.Stop on the UI thread cannot deadlock with a frame.
         ' The frames replaced are disposed, except a preview that cmdChup put into a slot.
         Me.BeginInvoke(New Action(Sub()
